@@ -1,0 +1,67 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Tav7 As System.Windows.Forms.Button
+    Friend WithEvents Tav8 As System.Windows.Forms.Button
+    Friend WithEvents Tav9 As System.Windows.Forms.Button
+    Friend WithEvents Tav10 As System.Windows.Forms.Button
+    Friend WithEvents Tav11 As System.Windows.Forms.Button
+    Friend WithEvents Tav12 As System.Windows.Forms.Button
+    Friend WithEvents Tav13 As System.Windows.Forms.Button
+    Friend WithEvents Tav14 As System.Windows.Forms.Button
+    Friend WithEvents Tav15 As System.Windows.Forms.Button
+    Friend WithEvents Tav40 As System.Windows.Forms.Button
+    Friend WithEvents Tav39 As System.Windows.Forms.Button
+    Friend WithEvents Tav38 As System.Windows.Forms.Button
+    Friend WithEvents Tav37 As System.Windows.Forms.Button
+    Friend WithEvents Tav36 As System.Windows.Forms.Button
+    Friend WithEvents Tav35 As System.Windows.Forms.Button
+    Friend WithEvents Tav34 As System.Windows.Forms.Button
+    Friend WithEvents Tav33 As System.Windows.Forms.Button
+    Friend WithEvents Tav32 As System.Windows.Forms.Button
+    Friend WithEvents Tav31 As System.Windows.Forms.Button
+    Friend WithEvents Tav30 As System.Windows.Forms.Button
+    Friend WithEvents Tav29 As System.Windows.Forms.Button
+    Friend WithEvents Tav28 As System.Windows.Forms.Button
+    Friend WithEvents Tav27 As System.Windows.Forms.Button
+    Friend WithEvents Tav26 As System.Windows.Forms.Button
+    Friend WithEvents Tav25 As System.Windows.Forms.Button
+    Friend WithEvents Tav24 As System.Windows.Forms.Button
+    Friend WithEvents Tav23 As System.Windows.Forms.Button
+    Friend WithEvents Tav22 As System.Windows.Forms.Button
+    Friend WithEvents Tav21 As System.Windows.Forms.Button
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents pnlMain As System.Windows.Forms.Panel
+    Friend WithEvents lblUscita As System.Windows.Forms.Label
+    Friend WithEvents picUscita As System.Windows.Forms.PictureBox
+    Friend WithEvents lblConfigurazione As System.Windows.Forms.Label
+    Friend WithEvents picConfigurazione As System.Windows.Forms.PictureBox
+    Friend WithEvents lblPC_CE As System.Windows.Forms.Label
+    Friend WithEvents picPC_CE As System.Windows.Forms.PictureBox
+    Friend WithEvents lblRistorante As System.Windows.Forms.Label
+    Friend WithEvents pictRistorante As System.Windows.Forms.PictureBox
+    Friend WithEvents btnConfigurazione As System.Windows.Forms.Button
+    Friend WithEvents btnRiceviDatiPC_CE As System.Windows.Forms.Button
+    Friend WithEvents btnEnd As System.Windows.Forms.Button
+    Friend WithEvents btnRistorante As System.Windows.Forms.Button
+    Friend WithEvents lblTavO As System.Windows.Forms.Label
+    Friend WithEvents lblTavOccupati As System.Windows.Forms.Button
+    Friend WithEvents lblTavC As System.Windows.Forms.Label
+    Friend WithEvents lblTavChiusi As System.Windows.Forms.Button
+    Friend WithEvents lblTavL As System.Windows.Forms.Label
+    Friend WithEvents lblTavLiberi As System.Windows.Forms.Button
+    Friend WithEvents lblVersione As System.Windows.Forms.Label
+    Friend WithEvents Tav20 As System.Windows.Forms.Button
+    Friend WithEvents Tav19 As System.Windows.Forms.Button
+    Friend WithEvents Tav18 As System.Windows.Forms.Button
+    Friend WithEvents Tav17 As System.Windows.Forms.Button
+    Friend WithEvents Tav16 As System.Windows.Forms.Button
+    Friend WithEvents TabRist3 As System.Windows.Forms.TabPage
+    Friend WithEvents Tav55 As System.Windows.Forms.Button
+    Friend WithEvents Tav54 As System.Windows.Forms.Button
+    Friend WithEvents Tav53 As System.Windows.Forms.Button
+    Friend WithEvents Tav52 As System.Windows.Forms.Button
+    Friend WithEvents Tav51 As System.Windows.Forms.Button
+    Friend WithEvents Tav50 As System.Windows.Forms.Button
+
+End Class
