@@ -76,6 +76,8 @@ Public Class UtilityFiles
             ' or shorter line throws, and the function returns False, though fields read before it
             ' stay set.
             ModVar.COMPUTER_NAME = linea.Substring(9)
+            ' As on Conferma, the folder gets its closing "\" so that file names can follow it.
+            If ModVar.COMPUTER_NAME <> "" AndAlso Not ModVar.COMPUTER_NAME.EndsWith("\") Then ModVar.COMPUTER_NAME &= "\"
             linea = sr.ReadLine()
             ModVar.CODICE_PALMARE = linea.Substring(8)
             linea = sr.ReadLine()

@@ -177,7 +177,7 @@ Partial Public Class frmComanda
     End Sub
 
     ''' <summary>
-    ''' Clears the focused variant. Only an old state of "+" or "--" changes the price; any other
+    ''' Clears the focused variant. Only an old state of "Con" or "Senza" changes the price; any other
     ''' old state only blanks the cell.
     ''' </summary>
     Private Sub btnVarianteClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVarianteClear.Click
@@ -199,13 +199,13 @@ Partial Public Class frmComanda
                 Moltiplicatore = CDbl(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text)
             End If
 
-            If VecchiaVariante = "+" Then
+            If VecchiaVariante = "Con" Then
                 ' Calcola il nuovo prezzo del piatto
                 PrezzoPiatto = PrezzoPiatto - (PrezzoVariante * Moltiplicatore)
                 ' Calcolo il nuovo totale del conto
                 lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) - (PrezzoVariante * Moltiplicatore), "0.00")
 
-            ElseIf VecchiaVariante = "--" Then
+            ElseIf VecchiaVariante = "Senza" Then
                 ' Calcola il nuovo prezzo del piatto
                 PrezzoPiatto = PrezzoPiatto + ((VARIANTE_NEGATIVA - 1) * (PrezzoVariante * Moltiplicatore))
                 ' Calcolo il nuovo totale del conto

@@ -111,11 +111,11 @@ Partial Public Class frmMain
                 ' Action_Table picks its action from it. Colours here and there must stay in step.
                 ' A stato outside these five leaves the button hidden and uncounted.
                 Select Case CType(drd.GetValue(3).ToString, Integer)
-                    Case StatoTavolo.LIBERO : myButton.BackColor = Color.Lime : myButton.Visible = True : myButton.Enabled = True : TAVOLI_LIBERI += 1
-                    Case StatoTavolo.CHIUSO : myButton.BackColor = Color.Yellow : myButton.Visible = True : myButton.Enabled = True : TAVOLI_CHIUSI += 1
-                    Case StatoTavolo.OCCUPATO : myButton.BackColor = Color.Red : myButton.Visible = True : myButton.Enabled = True : TAVOLI_OCCUPATI += 1
-                    Case StatoTavolo.PAGAMENTO : myButton.BackColor = Color.Orange : myButton.Visible = True : myButton.Enabled = True : TAVOLI_PAGAMENTI += 1
-                    Case StatoTavolo.PRENOTATO : myButton.BackColor = Color.Blue : myButton.Visible = True : myButton.Enabled = True : TAVOLI_PRENOTATI += 1
+                    Case ModVar.LIBERO : myButton.BackColor = Color.Lime : myButton.Visible = True : myButton.Enabled = True : TAVOLI_LIBERI += 1
+                    Case ModVar.CHIUSO : myButton.BackColor = Color.Yellow : myButton.Visible = True : myButton.Enabled = True : TAVOLI_CHIUSI += 1
+                    Case ModVar.OCCUPATO : myButton.BackColor = Color.Red : myButton.Visible = True : myButton.Enabled = True : TAVOLI_OCCUPATI += 1
+                    Case ModVar.PAGAMENTO : myButton.BackColor = Color.Orange : myButton.Visible = True : myButton.Enabled = True : TAVOLI_PAGAMENTI += 1
+                    Case ModVar.PRENOTATO : myButton.BackColor = Color.Blue : myButton.Visible = True : myButton.Enabled = True : TAVOLI_PRENOTATI += 1
                 End Select
             End While
 
@@ -539,11 +539,11 @@ Partial Public Class frmMain
                     ' counter and saves the change to file.
                     If Ris = MsgBoxResult.Yes Then
                         ' Il tavolo passa in stato chiuso
-                        mTavoli.SetStatoTavolo(CODICE_TAVOLO, StatoTavolo.CHIUSO)
+                        mTavoli.SetStatoTavolo(CODICE_TAVOLO, ModVar.CHIUSO)
                         myButton.BackColor = Color.Yellow
                         TAVOLI_OCCUPATI -= 1
                         TAVOLI_CHIUSI += 1
-                        mTavoli.SaveChiusuraToFile(CODICE_TAVOLO, StatoTavolo.CHIUSO)
+                        mTavoli.SaveChiusuraToFile(CODICE_TAVOLO, ModVar.CHIUSO)
                         TIMER_ENABLED = True
                     ElseIf Ris = MsgBoxResult.No Then
                         Dim Ris1 As Boolean = False
@@ -575,11 +575,11 @@ Partial Public Class frmMain
                     ' counter.
                     If Ris = MsgBoxResult.Yes Then
                         ' Il tavolo passa in stato libero
-                        mTavoli.SetStatoTavolo(CODICE_TAVOLO, StatoTavolo.CHIUSO)
+                        mTavoli.SetStatoTavolo(CODICE_TAVOLO, ModVar.LIBERO)
                         myButton.BackColor = Color.Lime
                         TAVOLI_LIBERI += 1
                         TAVOLI_PAGAMENTI -= 1
-                        mTavoli.SaveChiusuraToFile(CODICE_TAVOLO, StatoTavolo.LIBERO)
+                        mTavoli.SaveChiusuraToFile(CODICE_TAVOLO, ModVar.LIBERO)
                         TIMER_ENABLED = True
                     End If
                 Case Color.Blue  ' Prenotati

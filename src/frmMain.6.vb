@@ -321,13 +321,17 @@ Partial Public Class frmMain
         Action_Table()
     End Sub
     Private Sub Tav72_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tav72.Click
-        CODICE_TAVOLO = Tav73.Tag.ToString
+        CODICE_TAVOLO = Tav72.Tag.ToString
         Action_Table()
     End Sub
     Private Sub Tav73_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tav73.Click
-        CODICE_TAVOLO = Tav74.Tag.ToString
+        CODICE_TAVOLO = Tav73.Tag.ToString
         Action_Table()
 
+    End Sub
+    Private Sub Tav74_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tav74.Click
+        CODICE_TAVOLO = Tav74.Tag.ToString
+        Action_Table()
     End Sub
     Private Sub Tav75_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tav75.Click
         CODICE_TAVOLO = Tav75.Tag.ToString
