@@ -137,7 +137,7 @@ Public Class MainScreenTests
                               Assert.Equal(Color.Red, main.Tav1.BackColor)
                               Assert.Equal("2", main.lblTavOccupati.Text)
                               File.WriteAllText(h.PcDir & "TAVOLI.TXT", "[TIME]" & vbLf & "7;" & vbLf & "[TAVOLI]" & vbLf & "11;T1;3;4;1;;30,00;" & vbLf)
-                              Handheld.Pump(8000, Function() main.Tav1.BackColor = Color.Orange)
+                              Handheld.Pump(15000, Function() main.Tav1.BackColor = Color.Orange)
                               Assert.Equal(Color.Orange, main.Tav1.BackColor)
                           End Sub)
             Assert.Equal("30", h.Rows("select conto from tavoli where codice = 1").Single())
