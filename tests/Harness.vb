@@ -87,13 +87,17 @@ Public Class Handheld
     End Function
 
     ' Starts the program as Main does: frmMain's constructor opens the database and shows the
-    ' form modally; the job runs on the form once it is up, then the form is closed.
+    ' form modally; the job runs on the form once it is up, then the form is closed. A box the
+    ' constructor shows first (the database error) comes before the form: the starter ticks on
+    ' until the form is open and no box is left.
     Public Sub Start(ByVal job As Action(Of frmMain))
         Dim failure As Exception = Nothing
         Dim starter As New Timer With {.Interval = 100}
         AddHandler starter.Tick, Sub()
+                                     Dim open As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
+                                     Dim main As frmMain = open.OfType(Of frmMain)().FirstOrDefault(Function(f) f.Visible)
+                                     If main Is Nothing OrElse open.Any(Function(f) f.GetType().Name = "MessageBoxForm") Then Return
                                      starter.Stop()
-                                     Dim main As frmMain = Application.OpenForms.OfType(Of frmMain)().First()
                                      Try
                                          job(main)
                                      Catch ex As Exception

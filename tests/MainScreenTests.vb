@@ -19,7 +19,7 @@ Public Class MainScreenTests
     End Sub
 
     <Fact>
-    Public Sub StartWithoutTheDatabaseShowsTheErrorAndExits()
+    Public Sub StartWithoutTheDatabaseShowsTheErrorAndWritesNoSettings()
         Using h As New Handheld
             File.Delete(h.WorkDir & "TALRENIA.SDF")
             h.Start(Sub(main) Assert.False(File.Exists(h.PcDir & "CONFIG.FCT")))
