@@ -203,6 +203,10 @@ Public Class Tavoli
         Catch ex As Exception
             MessageBox.Show(ex.Message, "SqlCeData")
             Return False
+        Finally
+            ' On every path, early returns included, the copy is closed and the cursor restored.
+            If sr IsNot Nothing Then sr.Close()
+            Cursor.Current = Cursors.Default
         End Try
 
     End Function
@@ -351,7 +355,8 @@ Public Class Tavoli
 
         Finally
 
-            ' Finally restores the cursor on every path, early returns included.
+            ' Finally closes the copy and restores the cursor on every path, early returns included.
+            If sr IsNot Nothing Then sr.Close()
             Cursor.Current = Cursors.Default
 
         End Try
@@ -432,6 +437,9 @@ Public Class Tavoli
         Catch ex As Exception
             MessageBox.Show(ex.Message, "SqlCeData")
             Return False
+        Finally
+            If drSelect IsNot Nothing Then drSelect.Dispose()
+            If cmdSelect IsNot Nothing Then cmdSelect.Dispose()
         End Try
 
     End Function
@@ -675,6 +683,9 @@ Public Class Tavoli
         Catch ex As Exception
             MessageBox.Show(ex.Message, "TalreniaData")
             Return False
+        Finally
+            drSelect.Dispose()
+            cmdSelect.Dispose()
         End Try
 
     End Function
@@ -691,10 +702,10 @@ Public Class Tavoli
         Dim cmdSelect As SqlCeCommand = Nothing
         Dim sSql As String
         Dim sLine As String
+        Dim sw As StreamWriter = Nothing
 
         Try
 
-            Dim sw As StreamWriter
             Dim numCols As Int32
             Dim numRows As Int32
             Dim countCol As Int32
@@ -850,6 +861,8 @@ Public Class Tavoli
             cmdSelect = New SqlCeCommand(sSql, cnTalrenia)
             ' ExecuteReader is used here only to run the delete.
             drTavoli = cmdSelect.ExecuteReader
+            drTavoli.Dispose()
+            cmdSelect.Dispose()
 
             sSql = " delete from comande where codice = " & cod_comanda
 
@@ -870,6 +883,8 @@ Public Class Tavoli
         Catch ex As Exception
             MessageBox.Show(ex.Message, "TalreniaData")
             Return False
+        Finally
+            If sw IsNot Nothing Then sw.Close()
         End Try
 
     End Function

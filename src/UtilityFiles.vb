@@ -15,7 +15,7 @@ Public Class UtilityFiles
             '=====================================================
             If flag_modSync = 0 Then    'Sincrono
                 While Not ModVar.COPYFILE
-                    If Not File.Exists(destFileName) Then
+                    If File.Exists(destFileName) Then
                         ModVar.COPYFILE = True
                     End If
                 End While
@@ -60,6 +60,7 @@ Public Class UtilityFiles
     ' Legge dati da file di configurazione ini
     '=========================================
     Public Shared Function ReadFileINI(ByVal sourceFileName As String) As Boolean
+        Dim sr As StreamReader = Nothing
         Try
             If Not File.Exists(sourceFileName) Then
                 Return False
@@ -67,14 +68,14 @@ Public Class UtilityFiles
 
             ' Crea una stream reader e lo apre per leggere il file
             '=====================================================
-            Dim sr As StreamReader = File.OpenText(sourceFileName)
+            sr = File.OpenText(sourceFileName)
             Dim linea As String
 
             linea = sr.ReadLine()
             ' Each offset is the length of the key prefix written by WriteToFileINI, e.g.
             ' "computer=" is 9 characters. Lines must come in the same order as written. A missing
             ' or shorter line throws, and the function returns False, though fields read before it
-            ' stay set.
+            ' stay set; the file is closed on either path.
             ModVar.COMPUTER_NAME = linea.Substring(9)
             ' As on Conferma, the folder gets its closing "\" so that file names can follow it.
             If ModVar.COMPUTER_NAME <> "" AndAlso Not ModVar.COMPUTER_NAME.EndsWith("\") Then ModVar.COMPUTER_NAME &= "\"
@@ -95,6 +96,8 @@ Public Class UtilityFiles
         Catch e As Exception
             Console.WriteLine("The process failed: {0}", e.ToString())
             Return False
+        Finally
+            If sr IsNot Nothing Then sr.Close()
         End Try
         Return True
     End Function

@@ -132,10 +132,11 @@ Partial Public Class frmComanda
         Dim tmpINT As Integer
         Dim tmpItem As New ListViewItem
 
-        ' On blank input the buttons come back on, but the panel stays in front.
+        ' On blank input the panel is left, as Annulla leaves it, and the buttons come back on.
         If txtNewVariante.Text.Trim = "" Then
 
             MessageBox.Show("Inserire una Variante", "RistoPalm")
+            pnlNewVariante.SendToBack()
 
             btnVarianteClear.Enabled = True
             btnVariantePoco.Enabled = True

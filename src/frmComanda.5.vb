@@ -20,7 +20,7 @@ Partial Public Class frmComanda
         Dim conta_bottoni As Integer = 0
         Dim fc As Integer = 0
 
-        ' True unless an exception is caught below.
+        ' True unless an exception is caught below or a tab's courses fail to load.
         LoadMenu = True
 
         Try
@@ -45,7 +45,7 @@ Partial Public Class frmComanda
                     Me.TabCuinaBar.TabPages(conta_bottoni).Tag = rsd.GetValue(0).ToString
 
                     'carico le sue portate
-                    LoadPortate(conta_bottoni, rsd.GetValue(0).ToString())
+                    If Not LoadPortate(conta_bottoni, rsd.GetValue(0).ToString()) Then LoadMenu = False
 
 
                 End If
@@ -80,6 +80,8 @@ Partial Public Class frmComanda
             LoadMenu = False
 
         Finally
+
+            If rsd IsNot Nothing Then rsd.Dispose()
 
         End Try
 

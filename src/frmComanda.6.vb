@@ -122,17 +122,18 @@ Partial Public Class frmComanda
             olvItem.SubItems.Add(cod_piatto.ToString())
             olvItem.SubItems.Add((0))
             olvItem.SubItems.Add(desc_piatto)
-            olvItem.SubItems.Add(Format(prezzo, "0.00"))
+            olvItem.SubItems.Add(Format(prezzo * CDec(quantita), "0.00"))
             olvItem.SubItems.Add(quantita)
             olvItem.SubItems.Add("")
             olvItem.SubItems.Add(Format(prezzo, "0.00"))
             listaPietanze.Items.Add(olvItem)
             ' Evidenzia ultimo piatto inserito
             listaPietanze.Items(listaPietanze.Items.Count - 1).Focused = True
-            ' The label text is read back with CDbl, so it must stay numeric in the current
-            ' culture. If it is not, the generic handler runs after the row has already been
-            ' inserted.
-            lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) + CDbl(prezzo), "0.00")
+            ' The line and the total take the stored price, prezzo times quantita, as the list
+            ' rebuilt from comande shows it. The label text is read back with CDbl, so it must
+            ' stay numeric in the current culture. If it is not, the generic handler runs after the
+            ' row has already been inserted.
+            lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) + CDbl(prezzo * CDec(quantita)), "0.00")
             ' When TIPO_SELEZIONE is 0, each chosen dish returns the waiter to the order panel.
             ' Otherwise the dish panel stays in front for further picks.
             If TIPO_SELEZIONE = 0 Then
@@ -141,6 +142,7 @@ Partial Public Class frmComanda
                 pnlPiatti.SendToBack()
                 pnlComanda.BringToFront()
             End If
+            Return True
 
         Catch err As SqlCeException
             ' Gestione degli errori specifici per SQL 
@@ -167,9 +169,9 @@ Partial Public Class frmComanda
             Dim stringQuantita As String
             Dim prezzoUnitario As Double
             ' Preparazione della stringa da eseguire
-            sqlString = "select c.prezzo, c.quantita, p.prezzo  from comande c, piatti p where c.cod_comanda = " & CODICE_COMANDA & _
+            sqlString = "select c.prezzo, c.quantita, p.prezzo  from comande c, piatti p where c.codice = " & CODICE_COMANDA & _
                 " and c.cod_portata = " & cod_portata & " and c.cod_piatto = " & cod_piatto & " and c.cod_portata = p.cod_portata " & _
-                " and c.cod_piatto = p.cod_piatto"
+                " and c.cod_piatto = p.codice"
 
             ' Creazione dell'oggetto Command
             cmdTalrenia = New SqlCeCommand(sqlString, cnTalrenia)
@@ -180,21 +182,22 @@ Partial Public Class frmComanda
 
             prezzo = drTalrenia.GetValue(0)
             prezzoPiatto = drTalrenia.GetValue(2)
-            stringQuantita = drTalrenia.GetValue(1).ToString() + quantita
-            prezzoUnitario = prezzo + ((prezzoPiatto) * (CDec(stringQuantita) + 1))
+            stringQuantita = (CDec(drTalrenia.GetValue(1).ToString()) + CDec(quantita)).ToString()
+            ' The line keeps its price, variants included, and gains the added quantity's price.
+            prezzoUnitario = prezzo + ((prezzoPiatto) * CDec(quantita))
 
             ' Preparazione della stringa da eseguire
             sqlString = " update comande set " + _
              " cod_palmare ='" & CODICE_PALMARE & "', " + _
              " cod_cameriere ='" & CAMERIERE & "', " + _
              " quantita ='" & stringQuantita & "', " + _
-             " prezzo = " & prezzoUnitario & ", " + _
+             " prezzo = " & prezzoUnitario.ToString.Replace(",", ".") & ", " + _
              " data = '" & Now.Date & "'," + _
              " ora = '" & Now.Hour & ":" & Now.Minute & ":" & Now.Second & _
-             "', where numero_tavolo = '" & _
-             CODICE_TAVOLO & "', " + _
-             " and cod_comanda = " & CODICE_COMANDA & ", " + _
-             " and cod_portata = " & cod_portata & ", " + _
+             "' where cod_tavolo = '" & _
+             CODICE_TAVOLO & "' " + _
+             " and codice = " & CODICE_COMANDA & " " + _
+             " and cod_portata = " & cod_portata & " " + _
              " and cod_piatto = " & cod_piatto
 
             ' Creazione dell'oggetto Command
@@ -270,6 +273,7 @@ Partial Public Class frmComanda
                 cmdTalrenia.CommandText = sqlString
                 ' Esecuzione del comando
                 cmdTalrenia.ExecuteNonQuery()
+                cmdTalrenia.Dispose()
             End While
             ' Rilascio delle risorse associate al DataReader
             drTalrenia.Dispose()
@@ -288,6 +292,8 @@ Partial Public Class frmComanda
             Return codice_variante
         Finally
             ' Clausola finally eseguita in ogni caso
+            ' The reader is closed on every path, early returns included.
+            If drTalrenia IsNot Nothing Then drTalrenia.Dispose()
         End Try
     End Function
 
@@ -444,11 +450,11 @@ Partial Public Class frmComanda
             Dim olvItemP, olvItemS, olvItemA As ListViewItem
             Dim cod_piatto As Integer
             Dim stato As String
-            ' The loop runs from 1 to Count - 2 so that every row has both a previous and a next
-            ' neighbour. The last row is handled after the loop.
-            For i = 1 To listaPietanze.Items.Count - 2
+            ' The loop runs from 0 to Count - 2 so that every row has a next neighbour; the first
+            ' row stands as its own previous one. The last row is handled after the loop.
+            For i = 0 To listaPietanze.Items.Count - 2
                 olvItemA = listaPietanze.Items(i)
-                olvItemS = listaPietanze.Items(i - 1)
+                olvItemS = listaPietanze.Items(Math.Max(i - 1, 0))
                 olvItemP = listaPietanze.Items(i + 1)
 
                 cod_piatto = olvItemA.SubItems(0).Text

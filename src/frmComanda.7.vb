@@ -48,9 +48,10 @@ Partial Public Class frmComanda
 				' summed price is turned from a decimal comma into a dot for the SQL literal, so
 				' 12,50 becomes 12.50.
 				sb = "INSERT into comande values ('" & drTalrenia.GetValue(0).ToString & "', '" & drTalrenia.GetValue(1).ToString & "', " & drTalrenia.GetValue(2).ToString & ", " & drTalrenia.GetValue(3).ToString & ", " & drTalrenia.GetValue(4).ToString & ", '" & drTalrenia.GetValue(5).ToString & "', '" & drTalrenia.GetValue(6).ToString & "'," & drTalrenia.GetValue(7).ToString.Replace(",", ".") & "," & prog & ",'" & Now.Date & "','" & Now.Hour & ":" & Now.Minute & ":" & Now.Second & "'," & drTalrenia.GetValue(8).ToString & "," & cod_comanda & "," & 0 & ",Null)"
-				cmdTalrenia = New SqlCeCommand(sb, cnTalrenia)
-				cmdTalrenia.CommandText = sb
-				cmdTalrenia.ExecuteNonQuery()
+				cmdTalreniaIns = New SqlCeCommand(sb, cnTalrenia)
+				cmdTalreniaIns.CommandText = sb
+				cmdTalreniaIns.ExecuteNonQuery()
+				cmdTalreniaIns.Dispose()
 				prog = prog + 1
 				comunque = True
 			End While
@@ -85,7 +86,8 @@ Partial Public Class frmComanda
 			MessageBox.Show(ex.Message, "TalreniaData")
 			Return False
 		Finally
-
+			' The reader is closed on the error paths too, as it holds the shared connection.
+			If drTalrenia IsNot Nothing Then drTalrenia.Dispose()
 		End Try
 	End Function
 
@@ -330,9 +332,9 @@ Partial Public Class frmComanda
 			coefficiente = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
 			prog = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
 			sPrezzo = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text)
-			' A line already at "1/2" leaves the total and the list unchanged. For 1 to 7, the
-			' line price is split into a unit price and the full line price is taken off the
-			' total.
+			' A line already at "1/2" leaves the total and the list unchanged. For any other
+			' quantity, the line price is split into a unit price and the full line price is taken
+			' off the total.
 			Select Case coefficiente
 				Case "1/2"
 					Exit Sub
@@ -358,6 +360,10 @@ Partial Public Class frmComanda
 					sPrezzo = sPrezzo / 7
 					lblTotaleConto.Text = (Format((CType(lblTotaleConto.Text, Double) - (sPrezzo * 7)), "0.00"))
 				Case Else
+					' Any other quantity, such as 8 or the "0,5" of the line InsertPiatto has just
+					' added, is split in the same way.
+					sPrezzo = sPrezzo / CDec(coefficiente)
+					lblTotaleConto.Text = (Format((CType(lblTotaleConto.Text, Double) - (sPrezzo * CDec(coefficiente))), "0.00"))
 			End Select
 
 			' The half portion costs the unit price less COSTO_PERC_MEZZA_PORZIONE percent.
@@ -368,6 +374,9 @@ Partial Public Class frmComanda
 			prog = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text
 			listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text = "1/2"
 			listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text = sPrezzo
+			' The stored line becomes the same half portion. As in btnElimina, prog now holds column
+			' 6, the dish code, and column 0 holds the line's prog.
+			UpdatePiatto(CODICE_COMANDA, prog, CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text), "0,5", sPrezzo, 0, 0)
 		Catch ex As Exception
 			MsgBox("Selezionare un piatto/bevanda", MsgBoxStyle.Information)
 		End Try

@@ -90,6 +90,9 @@ Partial Public Class frmComanda
                 Case "4"
                     currTotale = currTotale / 4
                     lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * 4)), "0.00")
+                Case "5", "6", "7"
+                    currTotale = currTotale / CInt(xPos)
+                    lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * CInt(xPos))), "0.00")
             End Select
             lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) + (CDec(currTotale * 3)), "0.00")
             currTotale = currTotale * 3
@@ -126,6 +129,9 @@ Partial Public Class frmComanda
                     lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * 3)), "0.00")
                 Case "4"
                     Exit Sub
+                Case "5", "6", "7"
+                    currTotale = currTotale / CInt(xPos)
+                    lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * CInt(xPos))), "0.00")
             End Select
             lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) + (CDec(currTotale * 4)), "0.00")
             currTotale = currTotale * 4
@@ -138,7 +144,8 @@ Partial Public Class frmComanda
         End Try
     End Sub
     ''' <summary>
-    ''' Adds the focused dish with quantity "5" and relabels the focused order row as "5".
+    ''' Adds the focused dish with quantity "5" and reprices the focused order row as "5", as the
+    ''' x2 button does.
     ''' </summary>
     Private Sub btn_5X_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_5X.Click
         Try
@@ -153,7 +160,8 @@ Partial Public Class frmComanda
                     lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * 1)), "0.00")
                     currTotale = currPrezzoOri
                 Case "1"
-                    Exit Sub
+                    currTotale = currTotale / 1
+                    lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * 1)), "0.00")
                 Case "2"
                     currTotale = currTotale / 2
                     lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * 2)), "0.00")
@@ -173,8 +181,8 @@ Partial Public Class frmComanda
                     currTotale = currTotale / 7
                     lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * 7)), "0.00")
             End Select
-            lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) + (CDec(currTotale * 1)), "0.00")
-            currTotale = currTotale * 1
+            lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) + (CDec(currTotale * 5)), "0.00")
+            currTotale = currTotale * 5
             Dim currPos As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text)
 
             listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text = "5"

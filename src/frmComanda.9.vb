@@ -390,7 +390,7 @@ Partial Public Class frmComanda
 
     ''' <summary>
     ''' Inserts the selected menu dish with quantity "6", then reprices the focused row. The old row
-    ''' price is taken off the total, and one unit price is added back.
+    ''' price is taken off the total, and six unit prices are added back.
     ''' </summary>
     Private Sub btn_6x_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_6x.Click
         Try
@@ -410,7 +410,7 @@ Partial Public Class frmComanda
             multipatim = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(12).Text
 
             ' Worked example: a row "3" at 12.00 gives a unit price of 4.00. The total drops by
-            ' 12.00, then gains 4.00, and the row becomes "6" at 4.00.
+            ' 12.00, then gains 24.00, and the row becomes "6" at 24.00.
             Select Case Posizione
                 Case "1/2"
                     ' A half portion removes its whole current price and takes the unit price from
@@ -418,8 +418,8 @@ Partial Public Class frmComanda
                     lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) - (Prezzo_Temp * 1), "0.00")
                     Prezzo_Temp = multipatim
                 Case "1"
-                    ' A single portion leaves the total and the row untouched.
-                    Exit Sub
+                    Prezzo_Temp = Prezzo_Temp / 1
+                    lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) - (Prezzo_Temp * 1), "0.00")
                 Case "2"
                     ' Decimal division can leave a remainder such as 10.00 / 3. The "0.00" format
                     ' absorbs it in the total, but column 9 gets the unformatted value.
@@ -443,9 +443,9 @@ Partial Public Class frmComanda
             End Select
 
             ' Riporto in lista un nuovo piatto con il prezzo intero
-            lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) + (Prezzo_Temp * 1), "0.00")
+            lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) + (Prezzo_Temp * 6), "0.00")
 
-            Prezzo_Temp = Prezzo_Temp * 1
+            Prezzo_Temp = Prezzo_Temp * 6
 
             ' Eseguo l'aggiornamento dell'Item selezionato dalla lista
             index = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text
@@ -485,7 +485,8 @@ Partial Public Class frmComanda
                     lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) - (Prezzo_Temp * 1), "0.00")
                     Prezzo_Temp = multipatim
                 Case "1"
-                    Exit Sub
+                    Prezzo_Temp = Prezzo_Temp / 1
+                    lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) - (Prezzo_Temp * 1), "0.00")
                 Case "2"
                     Prezzo_Temp = Prezzo_Temp / 2
                     lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) - (Prezzo_Temp * 2), "0.00")
@@ -507,9 +508,9 @@ Partial Public Class frmComanda
             End Select
 
             ' Riporto in lista un nuovo piatto con il prezzo intero
-            lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) + (Prezzo_Temp * 1), "0.00")
+            lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) + (Prezzo_Temp * 7), "0.00")
 
-            Prezzo_Temp = Prezzo_Temp * 1
+            Prezzo_Temp = Prezzo_Temp * 7
 
             ' Eseguo l'aggiornamento dell'Item selezionato dalla lista
             index = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text

@@ -8,7 +8,7 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Form setup happens in the constructor, and the ShowDialog below blocks, so New returns only
-    ''' after the form is closed.
+    ''' after the form is closed, or at once when the database can't be opened.
     ''' </summary>
     Public Sub New()
         MyBase.New()
@@ -54,6 +54,8 @@ Partial Public Class frmMain
             Me.Text = "RistoPalm ver 3.4"
         Else
             Application.Exit()
+            ' Without a database the main screen is not shown: the program ends here.
+            Return
         End If
 
         ' Modal call; the cursor reset and input panel change below run only once this form

@@ -19,7 +19,7 @@ Partial Public Class frmMain
 
 
     ''' <summary>
-    ''' Accepts a quantity of at most 5 characters. A single character must be 1-9, so "0" alone is
+    ''' Accepts a quantity of 1 to 5 digits. A single character must be 1-9, so "0" alone is
     ''' rejected. Returns True with an empty errorMsg, or False with a message.
     ''' </summary>
     Private Function ValidaNum(ByVal qta As String, ByRef errorMsg As String) As Boolean
@@ -36,7 +36,7 @@ Partial Public Class frmMain
                 End Select
             Else
                 Dim i As Integer
-                For i = 1 To qta.Length - 1
+                For i = 0 To qta.Length - 1
                     c = qta.Chars(i)
                     Select Case c.ToString
                         Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9"
@@ -45,7 +45,7 @@ Partial Public Class frmMain
                 Next i
             End If
 
-            If isValid And qta.Length <= 5 Then
+            If isValid And qta.Length > 0 And qta.Length <= 5 Then
                 errorMsg = ""
                 Return True
             Else
@@ -128,6 +128,7 @@ Partial Public Class frmMain
 
             drd.Dispose()
             cmd.Dispose()
+            Return True
 
         Catch err As SqlCeException
             TalreniaData.ShowErrors(err)
@@ -135,6 +136,9 @@ Partial Public Class frmMain
         Catch e As Exception
             MessageBox.Show(e.Message, "Talrenia")
             Return False
+        Finally
+            If drd IsNot Nothing Then drd.Dispose()
+            If cmd IsNot Nothing Then cmd.Dispose()
         End Try
 
     End Function
@@ -204,7 +208,7 @@ Partial Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' Accepts only strings exactly 13 characters long.
+    ''' Accepts only strings of exactly 13 digits.
     ''' </summary>
     Private Function ValidaBarcode(ByVal barcode As String, ByRef errorMsg As String) As Boolean
 
@@ -212,7 +216,7 @@ Partial Public Class frmMain
         Dim c As Char
         Dim i As Integer
 
-        For i = 1 To barcode.Length - 1
+        For i = 0 To barcode.Length - 1
             c = barcode.Chars(i)
             Select Case c.ToString
                 Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9"
@@ -503,7 +507,7 @@ Partial Public Class frmMain
             Dim myButton As Button
 
             ' Stops the background refresh while the table is being handled. Paths that open
-            ' Comanda leave it off here.
+            ' Comanda leave it off here; an order code that can't be made turns it back on.
             TIMER_ENABLED = False
             ' Con tag uguale al numero del pulsante faccio corrispondere 
             ' all'indice dell'array il relativo riferimento
@@ -525,7 +529,7 @@ Partial Public Class frmMain
 
                     Ris = InitializeComanda(CODICE_TAVOLO, myButton.Text)
                     ' Abilito la form per immissione della comanda ad un tavolo libero
-                    Comanda.Visible = True
+                    If Ris Then Comanda.Visible = True Else TIMER_ENABLED = True
                 Case Color.Red  ' Occupato
 
                     ' Red = Occupato
@@ -549,7 +553,7 @@ Partial Public Class frmMain
                         Dim Ris1 As Boolean = False
                         Ris1 = InitializeComanda(CODICE_TAVOLO, myButton.Text)
                         Comanda.txtNumCoperti.Value = CType(mTavoli.GetNumCoperti(CODICE_TAVOLO), Decimal)
-                        Comanda.Visible = True
+                        If Ris1 Then Comanda.Visible = True Else TIMER_ENABLED = True
                     Else
                         TIMER_ENABLED = True
                     End If
@@ -561,7 +565,7 @@ Partial Public Class frmMain
                     ' Primo Cambio di stato del tavolo in Occupato non può togliere stato chiuso.
 
                     Ris = InitializeComanda(CODICE_TAVOLO, myButton.Text)
-                    Comanda.Visible = True
+                    If Ris Then Comanda.Visible = True Else TIMER_ENABLED = True
 
                 Case Color.Orange ' Pagamento
 
@@ -586,7 +590,7 @@ Partial Public Class frmMain
                     Dim Ris As Boolean = False
 
                     Ris = InitializeComanda(CODICE_TAVOLO, myButton.Text)
-                    Comanda.Visible = True
+                    If Ris Then Comanda.Visible = True Else TIMER_ENABLED = True
             End Select
 
             ' Labels are rewritten because the counters may have changed above.

@@ -107,8 +107,11 @@ Public Class Handheld
                                  End Sub
         starter.Start()
         Dim program As New frmMain()
-        ' When the program exits before its form shows, the job never runs; and the form's timers
-        ' belong to no container: stop them all, or they tick on into the next test.
+        ' Main then runs the form. When the constructor returned without showing it, Application.Run
+        ' ends at once on the quit that Application.Exit posted (left pending, that quit would end
+        ' the next test's form), or shows the form, and the job runs then. The form's timers belong
+        ' to no container: stop them all, or they tick on into the next test.
+        If starter.Enabled Then Application.Run(program)
         starter.Stop()
         program.Timer1.Stop()
         program.Timer2.Stop()

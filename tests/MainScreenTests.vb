@@ -19,10 +19,13 @@ Public Class MainScreenTests
     End Sub
 
     <Fact>
-    Public Sub StartWithoutTheDatabaseShowsTheErrorAndWritesNoSettings()
+    Public Sub StartWithoutTheDatabaseShowsTheErrorAndEnds()
         Using h As New Handheld
             File.Delete(h.WorkDir & "TALRENIA.SDF")
-            h.Start(Sub(main) Assert.False(File.Exists(h.PcDir & "CONFIG.FCT")))
+            Dim shown As Boolean = False
+            h.Start(Sub(main) shown = True)
+            Assert.False(shown)
+            Assert.False(File.Exists(h.PcDir & "CONFIG.FCT"))
             Assert.Contains(h.Messages, Function(m) m.Contains("cannot be found"))
         End Using
     End Sub
@@ -155,6 +158,22 @@ Public Class MainScreenTests
                               Assert.Equal(4D, comanda.txtNumCoperti.Value)
                               Assert.Equal(1, CODICE_COMANDA)
                           End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ATableOpensNoOrderWithoutAnOrderCodeAndTheRefreshGoesOn()
+        Using h As New Handheld
+            h.StartLoaded(Sub(main)
+                              h.Sql("update codici set codice = -1")
+                              For Each table In {main.Tav1, main.Tav2, main.Tav3, main.Tav5}
+                                  If table Is main.Tav3 Then h.Answers.Enqueue(MsgBoxResult.No)
+                                  table.PerformClick()
+                                  Assert.False(Application.OpenForms.OfType(Of frmComanda)().Any(Function(f) f.Visible))
+                                  Assert.True(TIMER_ENABLED)
+                              Next
+                          End Sub)
+            Assert.Equal(4, h.Messages.Where(Function(m) m = "Tavolo già servito dal cameriere: 1").Count())
         End Using
     End Sub
 

@@ -49,8 +49,16 @@ Public Class OrderScreenTests
                               Add(c, c.btnPiattoCucina_2, 1, c.btn_2X)
                               Assert.Equal(New String() {"Bruschetta", "Carbonara"}, Column(c.listaPietanze, 8))
                               Assert.Equal(New String() {"1", "2"}, Column(c.listaPietanze, 10))
+                              Add(c, c.btnPiattoCucina_2, 0, c.btn_5X)
+                              Add(c, c.btnPiattoCucina_2, 1, c.btn_6x)
+                              Add(c, c.btnPiattoCucina_2, 0, c.btn_7x)
+                              ' A half portion costs the unit price less the PC's 30 percent.
+                              Add(c, c.btnPiattoCucina_1, 0, c.btn_Dimezza)
+                              Assert.Equal("1/2", c.listaPietanze.Items(5).SubItems(10).Text)
+                              Assert.Equal(New Decimal() {4.5D, 18D, 50D, 54D, 70D, 3.15D}, Column(c.listaPietanze, 9).Select(Function(p) CDec(p)).ToArray())
+                              Assert.Equal("199,65", c.lblTotaleConto.Text)
                           End Sub)
-            Assert.Equal(New String() {"1|1|1|1|4,5|1", "1|1|3|2|18|2"},
+            Assert.Equal(New String() {"1|1|1|1|4,5|1", "1|1|3|2|18|2", "1|1|2|5|50|3", "1|1|3|6|54|4", "1|1|2|7|70|5", "1|1|1|0,5|3,15|6"},
                          h.Rows("select codice, cod_tavolo, cod_piatto, quantita, prezzo, prog from comande order by prog").ToArray())
         End Using
     End Sub
@@ -140,9 +148,16 @@ Public Class OrderScreenTests
             h.StartLoaded(Sub(main)
                               Dim c = OpenOrder(main)
                               Add(c, c.btnPiattoCucina_2, 1, c.btnAttesa)
+                              Add(c, c.btnPiattoCucina_1, 0, c.btnAttesa)
                               c.btnInvia.PerformClick()
                               c.txtNumCoperti.Value = 3
-                              Handheld.Tap(c.listaPietanze, 0)
+                              ' A wait marker moved up to the first row holds the dish below it.
+                              Handheld.Tap(c.listaPietanze, 1)
+                              c.btnAttesa.PerformClick()
+                              Handheld.Tap(c.listaPietanze, 1)
+                              c.btnSU.PerformClick()
+                              Assert.Equal(New String() {ATTESA, "Carbonara", "Bruschetta"}, Column(c.listaPietanze, 8))
+                              Handheld.Tap(c.listaPietanze, 1)
                               c.btnVariante.PerformClick()
                               Handheld.Tap(c.ListaVariantiDisp, 0)
                               c.btnVariantePiu.PerformClick()
@@ -151,7 +166,7 @@ Public Class OrderScreenTests
                               Assert.False(c.Visible)
                               Assert.Equal(Color.Red, main.Tav1.BackColor)
                           End Sub)
-            Assert.Equal(New String() {"[ABC]", "[COMANDE]", "P1;11;1;3;3;1;1;0;", "[VARIANTI]", "11;1;1;Con;Parmigiano;2;"}, h.SentFiles().Single())
+            Assert.Equal(New String() {"[ABC]", "[COMANDE]", "P1;11;1;3;3;1;1;1;", "P1;11;1;3;1;1;2;0;", "[VARIANTI]", "11;1;1;Con;Parmigiano;2;"}, h.SentFiles().Single())
             Assert.Empty(h.Rows("select * from comande"))
             Assert.Empty(h.Rows("select * from piatti_varianti"))
             Assert.Equal("2|3", h.Rows("select stato, num_coperti from tavoli where codice = 1").Single())

@@ -53,6 +53,18 @@ Public Class RulesTests
     End Sub
 
     <Fact>
+    Public Sub ASynchronousCopyReturnsOnceTheCopyIsThere()
+        Using h As New Handheld
+            File.WriteAllText(h.WorkDir & "CMD1.txt", "[ABC]")
+            ' The first synchronous copy only arms the wait; each later one waits for its copy.
+            Dim copies = Threading.Tasks.Task.Run(Function() {"CMD1.txt", "CMD2.txt"}.All(
+                Function(name) UtilityFiles.CopyCEPC(h.WorkDir & "CMD1.txt", h.PcDir & name, False, 0)))
+            Assert.True(copies.Wait(10000) AndAlso copies.Result)
+            Assert.Equal("[ABC]", File.ReadAllText(h.PcDir & "CMD2.txt").Trim())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NewCodesFollowTheStoredOnes()
         Using h As New Handheld
             h.Start(Sub(main)
