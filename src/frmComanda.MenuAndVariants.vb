@@ -373,7 +373,7 @@ Partial Public Class frmComanda
         LoadPiatti(CODICE_PORTATA)
     End Sub
 
-    Private Sub btnPiattoCucina_23_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPiattoCucina_23.Click
+    Private Sub btnPiattoCucina_23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPiattoCucina_23.Click
         CODICE_PORTATA = btnPiattoCucina_23.Tag
         LoadPiatti(CODICE_PORTATA)
     End Sub
@@ -538,7 +538,7 @@ Partial Public Class frmComanda
         ' When the first kitchen tab control is still unlabeled, the first kitchen category is
         ' loaded so the dish list is not empty.
         If TabCucina.Controls(0).Text = "" Then
-            btnMenuCucina_1_Click(sender, e)
+            btnPiattoCucina_1_Click(sender, e)
         End If
         btnInvia.Text = "Lista"
         AbilitaLista()
@@ -552,7 +552,7 @@ Partial Public Class frmComanda
         ' Index 0 reloads the first kitchen category, and any other index reloads the first bar
         ' category.
         If TabCuinaBar.SelectedIndex = 0 Then
-            btnMenuCucina_1_Click(sender, e)
+            btnPiattoCucina_1_Click(sender, e)
         Else
             btnMenuBar_1_Click(sender, e)
         End If

@@ -245,12 +245,12 @@ Partial Public Class frmComanda
 	''' <summary>
 	''' The button's Tag holds the course code. CInt throws if the Tag is empty or not numeric.
 	''' </summary>
-	Private Sub btnMenuCucina_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPiattoCucina_1.Click
+	Private Sub btnPiattoCucina_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPiattoCucina_1.Click
 		CODICE_PORTATA = CInt(btnPiattoCucina_1.Tag)
 		LoadPiatti(CODICE_PORTATA)
 	End Sub
 
-	Private Sub btnMenuCucina_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPiattoCucina_2.Click
+	Private Sub btnPiattoCucina_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPiattoCucina_2.Click
 		CODICE_PORTATA = CInt(btnPiattoCucina_2.Tag)
 		LoadPiatti(CODICE_PORTATA)
 	End Sub

@@ -6,7 +6,7 @@ Partial Public Class frmComanda
     ''' Runs on the "Poco" button. It marks the focused modifier "Poco" and moves the price by the
     ''' modifier price times the portion factor.
     ''' </summary>
-    Private Sub btnVarianteCon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVariantePoco.Click
+    Private Sub btnVariantePoco_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVariantePoco.Click
         Try
             Dim passItems As New ListViewItem
             Dim tmpPrice, tmpPiet, pz As Decimal
@@ -40,7 +40,7 @@ Partial Public Class frmComanda
                 tmpPrice = CDec(tmpPrice + VARIANTE_NEGATIVA * (pz * fattore)) 'le aggiunge al prezzo piatto
                 Me.lblTotaleConto.Text = Format(CDbl(Me.lblTotaleConto.Text) + VARIANTE_NEGATIVA * (pz * fattore), "0.00")
 
-            ElseIf tipoVariante = "Con" Then ' se prima era molto
+            ElseIf tipoVariante = "Con" Then ' se prima era con
 
                 tmpPrice = CDec(tmpPrice - VARIANTE_NEGATIVA * (pz * fattore)) ' le toglie al prezzo piatto
                 Me.lblTotaleConto.Text = Format(CDbl(Me.lblTotaleConto.Text) - VARIANTE_NEGATIVA * (pz * fattore), "0.00")
@@ -57,7 +57,7 @@ Partial Public Class frmComanda
     ''' <summary>
     ''' Runs on the "Molto" button. The price rules are the same as for "Poco".
     ''' </summary>
-    Private Sub btnVarianteSenza_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVarianteMolto.Click
+    Private Sub btnVarianteMolto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVarianteMolto.Click
 
         Try
             Dim passItems As New ListViewItem
@@ -86,7 +86,7 @@ Partial Public Class frmComanda
                 tmpPrice = CDec(tmpPrice + VARIANTE_NEGATIVA * (pz * fattore)) 'le aggiunge al prezzo piatto
                 Me.lblTotaleConto.Text = Format(CDbl(Me.lblTotaleConto.Text) + VARIANTE_NEGATIVA * (pz * fattore), "0.00")
 
-            ElseIf tipoVariante = "Con" Then ' se prima era molto
+            ElseIf tipoVariante = "Con" Then ' se prima era con
 
                 tmpPrice = CDec(tmpPrice - VARIANTE_NEGATIVA * (pz * fattore)) ' le toglie al prezzo piatto
                 Me.lblTotaleConto.Text = Format(CDbl(Me.lblTotaleConto.Text) - VARIANTE_NEGATIVA * (pz * fattore), "0.00")
@@ -121,7 +121,7 @@ Partial Public Class frmComanda
         txtNewVariante.Focus()
     End Sub
 
-    Private Sub Label1_ParentChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblNewVariante.ParentChanged
+    Private Sub lblNewVariante_ParentChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblNewVariante.ParentChanged
 
     End Sub
 

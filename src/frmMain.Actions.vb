@@ -250,7 +250,7 @@ Partial Public Class frmMain
 
     Private Sub btConferma_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btConferma.Click
 
-        Dim NET_DOMAIN As String
+        Dim NET_PALMARE As String
         Dim NET_COMPUTER As String
         Dim PASSWD As String
         Dim COD_ATTIVAZIONE As String
@@ -265,7 +265,7 @@ Partial Public Class frmMain
         Else
 
             NET_COMPUTER = txtComputer.Text
-            NET_DOMAIN = txtPalmare.Text
+            NET_PALMARE = txtPalmare.Text
             PASSWD = txtPassword.Text
             COD_ATTIVAZIONE = txtCodAttivazione.Text
             ' The code comes from the code combo at the name combo's index, which relies on the
@@ -292,7 +292,7 @@ Partial Public Class frmMain
                 COMPUTER_NAME = NET_COMPUTER
             End If
 
-            CODICE_PALMARE = NET_DOMAIN
+            CODICE_PALMARE = NET_PALMARE
             ModVar.PASSWD = PASSWD
             ModVar.COD_ATTIVAZIONE = COD_ATTIVAZIONE
             ModVar.CAMERIERE = CAMERIERE
@@ -300,7 +300,7 @@ Partial Public Class frmMain
 
             ' Values are written to ModVar first and then to the INI file, so the running session
             ' uses them even before the next start.
-            UtilityFiles.WriteToFileINI(DIR_WORK_CE & FILE_INI_CE, NET_COMPUTER, NET_DOMAIN, PASSWD, COD_ATTIVAZIONE, CAMERIERE, TIPO_SEL)
+            UtilityFiles.WriteToFileINI(DIR_WORK_CE & FILE_INI_CE, NET_COMPUTER, NET_PALMARE, PASSWD, COD_ATTIVAZIONE, CAMERIERE, TIPO_SEL)
 
             Text = "RistoPalm ver 3.4"
             pnlMain.BringToFront()
@@ -343,11 +343,11 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub txtDominio_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPalmare.GotFocus
+    Private Sub txtPalmare_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPalmare.GotFocus
         InputPanel1.Enabled = True
     End Sub
 
-    Private Sub txtDominio_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPalmare.LostFocus
+    Private Sub txtPalmare_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPalmare.LostFocus
     End Sub
 
 
@@ -441,7 +441,7 @@ Partial Public Class frmMain
         System.Windows.Forms.Cursor.Current = Cursors.Default
     End Sub
 
-    Private Sub btnUscitaRist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUscitaRistorante.Click
+    Private Sub btnUscitaRistorante_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUscitaRistorante.Click
 
         ' Stopping TIMER_ENABLED also stops Timer2 at the next Timer1 tick.
         pnlRistorante.Visible = False
@@ -468,7 +468,7 @@ Partial Public Class frmMain
 
 #Region " Pulsanti Funzioni "
 
-    Private Sub picTrasmissione_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picPC_CE.Click
+    Private Sub picPC_CE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picPC_CE.Click
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         btnRiceviDatiPC_CE_Click(sender, e)
         System.Windows.Forms.Cursor.Current = Cursors.Default

@@ -17,7 +17,7 @@ Partial Public Class frmMain
         Me.picConfermaConfig = New System.Windows.Forms.PictureBox
         Me.lblPassword = New System.Windows.Forms.Label
         Me.txtPassword = New System.Windows.Forms.TextBox
-        Me.lblDominio = New System.Windows.Forms.Label
+        Me.lblPalmare = New System.Windows.Forms.Label
         Me.txtPalmare = New System.Windows.Forms.TextBox
         Me.lblNomeComputer = New System.Windows.Forms.Label
         Me.txtComputer = New System.Windows.Forms.TextBox
@@ -186,7 +186,7 @@ Partial Public Class frmMain
         Me.pnlConfigura.Controls.Add(Me.picConfermaConfig)
         Me.pnlConfigura.Controls.Add(Me.lblPassword)
         Me.pnlConfigura.Controls.Add(Me.txtPassword)
-        Me.pnlConfigura.Controls.Add(Me.lblDominio)
+        Me.pnlConfigura.Controls.Add(Me.lblPalmare)
         Me.pnlConfigura.Controls.Add(Me.txtPalmare)
         Me.pnlConfigura.Controls.Add(Me.lblNomeComputer)
         Me.pnlConfigura.Controls.Add(Me.txtComputer)
@@ -270,13 +270,13 @@ Partial Public Class frmMain
         Me.txtPassword.Size = New System.Drawing.Size(216, 20)
         Me.txtPassword.TabIndex = 36
         '
-        'lblDominio
+        'lblPalmare
         '
-        Me.lblDominio.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular)
-        Me.lblDominio.Location = New System.Drawing.Point(7, 41)
-        Me.lblDominio.Name = "lblDominio"
-        Me.lblDominio.Size = New System.Drawing.Size(123, 14)
-        Me.lblDominio.Text = "Codice Palmare"
+        Me.lblPalmare.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.lblPalmare.Location = New System.Drawing.Point(7, 41)
+        Me.lblPalmare.Name = "lblPalmare"
+        Me.lblPalmare.Size = New System.Drawing.Size(123, 14)
+        Me.lblPalmare.Text = "Codice Palmare"
         '
         'txtPalmare
         '

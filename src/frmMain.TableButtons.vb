@@ -4,7 +4,7 @@ Partial Public Class frmMain
 #Region " Windows Form Designer generated code "
 #End Region
 
-#Region "Tav040-Tav060"
+#Region "Tav016-Tav060"
 
     ''' <summary>
     ''' Every table handler follows this pattern: copy the button's Tag into CODICE_TAVOLO, then

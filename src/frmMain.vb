@@ -93,7 +93,7 @@ Partial Public Class frmMain
     Friend WithEvents btAnnulla As System.Windows.Forms.Button
     Friend WithEvents lblPassword As System.Windows.Forms.Label
     Friend WithEvents txtPassword As System.Windows.Forms.TextBox
-    Friend WithEvents lblDominio As System.Windows.Forms.Label
+    Friend WithEvents lblPalmare As System.Windows.Forms.Label
     Friend WithEvents txtPalmare As System.Windows.Forms.TextBox
     Friend WithEvents lblNomeComputer As System.Windows.Forms.Label
     Friend WithEvents txtComputer As System.Windows.Forms.TextBox
