@@ -167,7 +167,7 @@ Partial Public Class frmComanda
             Dim sqlString As String
             Dim prezzo, prezzoPiatto As Decimal
             Dim stringQuantita As String
-            Dim prezzoUnitario As Double
+            Dim prezzoRiga As Double
             ' Preparazione della stringa da eseguire
             sqlString = "select c.prezzo, c.quantita, p.prezzo  from comande c, piatti p where c.codice = " & CODICE_COMANDA & _
                 " and c.cod_portata = " & cod_portata & " and c.cod_piatto = " & cod_piatto & " and c.cod_portata = p.cod_portata " & _
@@ -184,14 +184,14 @@ Partial Public Class frmComanda
             prezzoPiatto = drTalrenia.GetValue(2)
             stringQuantita = (CDec(drTalrenia.GetValue(1).ToString()) + CDec(quantita)).ToString()
             ' The line keeps its price, variants included, and gains the added quantity's price.
-            prezzoUnitario = prezzo + ((prezzoPiatto) * CDec(quantita))
+            prezzoRiga = prezzo + ((prezzoPiatto) * CDec(quantita))
 
             ' Preparazione della stringa da eseguire
             sqlString = " update comande set " + _
              " cod_palmare ='" & CODICE_PALMARE & "', " + _
              " cod_cameriere ='" & CAMERIERE & "', " + _
              " quantita ='" & stringQuantita & "', " + _
-             " prezzo = " & prezzoUnitario.ToString.Replace(",", ".") & ", " + _
+             " prezzo = " & prezzoRiga.ToString.Replace(",", ".") & ", " + _
              " data = '" & Now.Date & "'," + _
              " ora = '" & Now.Hour & ":" & Now.Minute & ":" & Now.Second & _
              "' where cod_tavolo = '" & _
@@ -446,55 +446,55 @@ Partial Public Class frmComanda
 
     Private Function InsertAttese() As Boolean
         Try
-            Dim i, cod_portata As Integer
-            Dim olvItemP, olvItemS, olvItemA As ListViewItem
-            Dim cod_piatto As Integer
-            Dim stato As String
+            Dim i, cod_piatto As Integer
+            Dim olvItemS, olvItemP, olvItemA As ListViewItem
+            Dim prog As Integer
+            Dim quantita As String
             ' The loop runs from 0 to Count - 2 so that every row has a next neighbour; the first
             ' row stands as its own previous one. The last row is handled after the loop.
             For i = 0 To listaPietanze.Items.Count - 2
                 olvItemA = listaPietanze.Items(i)
-                olvItemS = listaPietanze.Items(Math.Max(i - 1, 0))
-                olvItemP = listaPietanze.Items(i + 1)
+                olvItemP = listaPietanze.Items(Math.Max(i - 1, 0))
+                olvItemS = listaPietanze.Items(i + 1)
 
-                cod_piatto = olvItemA.SubItems(0).Text
-                cod_portata = olvItemA.SubItems(6).Text
+                prog = olvItemA.SubItems(0).Text
+                cod_piatto = olvItemA.SubItems(6).Text
                 ' The row's list position i is stored as the dish's order.
-                UpdateOrdinePiatto(CODICE_COMANDA, cod_portata, cod_piatto, i)
+                UpdateOrdinePiatto(CODICE_COMANDA, cod_piatto, prog, i)
 
                 Select Case olvItemA.SubItems(8).Text
                     Case "ATTENDERE"
                         ' se il piatto venisse eliminato prima di poter inserire l'attesa
-                        If olvItemP.SubItems(8).Text = "----------------------" Then
+                        If olvItemS.SubItems(8).Text = "----------------------" Then
                             ' If the dish after a wait marker was removed, leaving a separator,
                             ' the marker applies to the row after that. At the end of the list i +
                             ' 2 is out of range, and the generic handler cancels the send.
-                            olvItemP = listaPietanze.Items(i + 2)
+                            olvItemS = listaPietanze.Items(i + 2)
                         End If
-                        cod_piatto = olvItemP.SubItems(0).Text
-                        cod_portata = olvItemP.SubItems(6).Text
-                        If olvItemP.SubItems(10).Text = "1/2" Then
-                            stato = "1/2"
+                        prog = olvItemS.SubItems(0).Text
+                        cod_piatto = olvItemS.SubItems(6).Text
+                        If olvItemS.SubItems(10).Text = "1/2" Then
+                            quantita = "1/2"
                         Else
-                            stato = olvItemP.SubItems(10).Text
+                            quantita = olvItemS.SubItems(10).Text
                         End If
                         ' A wait marker writes the following dish with 1.
-                        UpdatePiatto(CODICE_COMANDA, cod_portata, cod_piatto, stato, 0, 1, i)
+                        UpdatePiatto(CODICE_COMANDA, cod_piatto, prog, quantita, 0, 1, i)
 
                     Case "----------------------"
                         ' A separator next to a wait marker is skipped. The marker already updated
                         ' the following dish, so each dish is written with only one of the two
                         ' values.
-                        If olvItemS.SubItems(8).Text = "ATTENDERE" Or olvItemP.SubItems(8).Text = "ATTENDERE" Then Continue For
-                        cod_piatto = olvItemP.SubItems(0).Text
-                        cod_portata = olvItemP.SubItems(6).Text
-                        If olvItemP.SubItems(10).Text = "1/2" Then
-                            stato = "1/2"
+                        If olvItemP.SubItems(8).Text = "ATTENDERE" Or olvItemS.SubItems(8).Text = "ATTENDERE" Then Continue For
+                        prog = olvItemS.SubItems(0).Text
+                        cod_piatto = olvItemS.SubItems(6).Text
+                        If olvItemS.SubItems(10).Text = "1/2" Then
+                            quantita = "1/2"
                         Else
-                            stato = olvItemP.SubItems(10).Text
+                            quantita = olvItemS.SubItems(10).Text
                         End If
                         ' A separator writes the following dish with 2.
-                        UpdatePiatto(CODICE_COMANDA, cod_portata, cod_piatto, stato, 0, 2, i)
+                        UpdatePiatto(CODICE_COMANDA, cod_piatto, prog, quantita, 0, 2, i)
                 End Select
             Next
             ' With an empty list this index is -1. Items(-1) throws, and the generic handler
@@ -503,9 +503,9 @@ Partial Public Class frmComanda
             olvItemA = listaPietanze.Items(i)
             ' The last row gets an order only if it is a dish and not a separator or wait marker.
             If olvItemA.SubItems(8).Text <> "----------------------" And olvItemA.SubItems(8).Text <> "ATTENDERE" Then
-                cod_piatto = olvItemA.SubItems(0).Text
-                cod_portata = olvItemA.SubItems(6).Text
-                UpdateOrdinePiatto(CODICE_COMANDA, cod_portata, cod_piatto, i)
+                prog = olvItemA.SubItems(0).Text
+                cod_piatto = olvItemA.SubItems(6).Text
+                UpdateOrdinePiatto(CODICE_COMANDA, cod_piatto, prog, i)
             End If
 
             Return True

@@ -232,24 +232,24 @@ Partial Public Class frmComanda
         Try
 
             ' Procedura di inserimento del piatto
-            Dim valore_variante As Integer
+            Dim IDPiatto As Integer
             Dim IDVariante As Integer
             Dim i As Integer
             Dim PrezzoPiatto As Decimal
-            Dim IDPiatto As Integer
-            Dim Variante_Bool As String
+            Dim Prog As Integer
+            Dim StatoVariante As String
             Dim InsVariante As String = ""
 
-            Variante_Bool = ""
+            StatoVariante = ""
 
             ' Prendo il valore ID e l'ID del piatto dove inserisco la variante
-            valore_variante = listaPietanze.Items(activeItem).SubItems(6).Text
+            IDPiatto = listaPietanze.Items(activeItem).SubItems(6).Text
             ' Column 6 and column 0 together with CODICE_COMANDA identify the dish line for the
             ' delete, the inserts and the price update.
-            IDPiatto = listaPietanze.Items(activeItem).SubItems(0).Text
+            Prog = listaPietanze.Items(activeItem).SubItems(0).Text
 
             ' Elimino la variante
-            DeleteVariante(CODICE_COMANDA, valore_variante, IDPiatto)
+            DeleteVariante(CODICE_COMANDA, IDPiatto, Prog)
 
             ' Prendo il valore del prezzo del piatto
             PrezzoPiatto = listaPietanze.Items(activeItem).SubItems(9).Text
@@ -259,12 +259,12 @@ Partial Public Class frmComanda
             For i = 0 To ListaVariantiDisp.Items.Count - 1
 
                 ' A blank state means no variant and is not stored.
-                Variante_Bool = ListaVariantiDisp.Items(i).SubItems(4).Text
+                StatoVariante = ListaVariantiDisp.Items(i).SubItems(4).Text
 
-                If Variante_Bool <> "" Then
+                If StatoVariante <> "" Then
 
                     IDVariante = ListaVariantiDisp.Items(i).SubItems(1).Text
-                    InsertVariante(CODICE_COMANDA, valore_variante, IDVariante, IDPiatto, Variante_Bool)
+                    InsertVariante(CODICE_COMANDA, IDPiatto, IDVariante, Prog, StatoVariante)
 
                     InsVariante = "Si"
 
@@ -277,7 +277,7 @@ Partial Public Class frmComanda
             listaPietanze.Items(activeItem).SubItems(11).Text = InsVariante
 
             ' Aggiorno il prezzo del piatto
-            UpdatePrezzoPiatto(CODICE_COMANDA, valore_variante, IDPiatto, PrezzoPiatto, InsVariante)
+            UpdatePrezzoPiatto(CODICE_COMANDA, IDPiatto, Prog, PrezzoPiatto, InsVariante)
 
             ' Disabilito il bottone Varianti & abilito quello delle liste
             DisabilitaVariante()
@@ -397,26 +397,26 @@ Partial Public Class frmComanda
             ' Questa subroutine consente la Multi_Unità
             Dim obj As New ListViewItem
             Dim index As Integer
-            Dim multipatim, Prezzo_Temp As Decimal
+            Dim PrezzoUnitario, Prezzo_Temp As Decimal
             Dim ID_Piatto As Integer
-            Dim Posizione As String
+            Dim Quantita As String
 
             ' Inserisco il piatto in lista
             InsertPiatto(CODICE_COMANDA, CODICE_TAVOLO, CODICE_PORTATA, ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(0).Text, "6", ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(1).Text)
 
-            Posizione = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
+            Quantita = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
             ID_Piatto = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text
             Prezzo_Temp = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text
-            multipatim = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(12).Text
+            PrezzoUnitario = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(12).Text
 
             ' Worked example: a row "3" at 12.00 gives a unit price of 4.00. The total drops by
             ' 12.00, then gains 24.00, and the row becomes "6" at 24.00.
-            Select Case Posizione
+            Select Case Quantita
                 Case "1/2"
                     ' A half portion removes its whole current price and takes the unit price from
                     ' column 12.
                     lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) - (Prezzo_Temp * 1), "0.00")
-                    Prezzo_Temp = multipatim
+                    Prezzo_Temp = PrezzoUnitario
                 Case "1"
                     Prezzo_Temp = Prezzo_Temp / 1
                     lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) - (Prezzo_Temp * 1), "0.00")
@@ -468,22 +468,22 @@ Partial Public Class frmComanda
             ' Questa subroutine consente la Multi_Unità
             Dim obj As New ListViewItem
             Dim index As Integer
-            Dim multipatim, Prezzo_Temp As Decimal
+            Dim PrezzoUnitario, Prezzo_Temp As Decimal
             Dim ID_Piatto As Integer
-            Dim Posizione As String
+            Dim Quantita As String
 
             ' Inserisco il piatto in lista
             InsertPiatto(CODICE_COMANDA, CODICE_TAVOLO, CODICE_PORTATA, ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(0).Text, "7", ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(1).Text)
 
-            Posizione = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
+            Quantita = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
             ID_Piatto = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text
             Prezzo_Temp = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text
-            multipatim = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(12).Text
+            PrezzoUnitario = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(12).Text
 
-            Select Case Posizione
+            Select Case Quantita
                 Case "1/2"
                     lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) - (Prezzo_Temp * 1), "0.00")
-                    Prezzo_Temp = multipatim
+                    Prezzo_Temp = PrezzoUnitario
                 Case "1"
                     Prezzo_Temp = Prezzo_Temp / 1
                     lblTotaleConto.Text = Format(CDbl(lblTotaleConto.Text) - (Prezzo_Temp * 1), "0.00")

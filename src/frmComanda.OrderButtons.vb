@@ -17,7 +17,7 @@ Partial Public Class frmComanda
             ' order row. On that row, subitem 10 holds the quantity text, 9 the row total and 12
             ' the unit price.
             InsertPiatto(CODICE_COMANDA, CODICE_TAVOLO, CODICE_PORTATA, ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(0).Text, "2", ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(1).Text)
-            Dim xPos As String = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
+            Dim xQuantita As String = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
             Dim xCodice As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
             Dim currTotale As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text)
             Dim currPrezzoOri As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(12).Text)
@@ -25,7 +25,7 @@ Partial Public Class frmComanda
             ' lblTotaleConto.Text, so they must stay in this order. Example: quantity "3" with
             ' total 15.00 gives a unit of 5.00; the bill drops by 15.00, rises by 10.00, and the
             ' row becomes 10.00.
-            Select Case xPos
+            Select Case xQuantita
                 ' A half portion takes its row total off whole and restarts from the unit price in
                 ' subitem 12, because its total is not a multiple of that unit.
                 Case "1/2"
@@ -69,13 +69,13 @@ Partial Public Class frmComanda
         Try
             Dim elemento As New ListViewItem
             InsertPiatto(CODICE_COMANDA, CODICE_TAVOLO, CODICE_PORTATA, ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(0).Text, "3", ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(1).Text)
-            Dim xPos As String = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
+            Dim xQuantita As String = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
             Dim xCodice As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
             Dim currTotale As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text)
             Dim currPrezzoOri As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(12).Text)
             ' Same steps as the x2 button. Example: quantity "2" with total 12.00 gives a unit of
             ' 6.00; the bill drops by 12.00, rises by 18.00, and the row becomes 18.00.
-            Select Case xPos
+            Select Case xQuantita
                 Case "1/2"
                     lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * 1)), "0.00")
                     currTotale = currPrezzoOri
@@ -91,8 +91,8 @@ Partial Public Class frmComanda
                     currTotale = currTotale / 4
                     lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * 4)), "0.00")
                 Case "5", "6", "7"
-                    currTotale = currTotale / CInt(xPos)
-                    lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * CInt(xPos))), "0.00")
+                    currTotale = currTotale / CInt(xQuantita)
+                    lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * CInt(xQuantita))), "0.00")
             End Select
             lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) + (CDec(currTotale * 3)), "0.00")
             currTotale = currTotale * 3
@@ -108,13 +108,13 @@ Partial Public Class frmComanda
         Try
             Dim elemento As New ListViewItem
             InsertPiatto(CODICE_COMANDA, CODICE_TAVOLO, CODICE_PORTATA, ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(0).Text, "4", ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(1).Text)
-            Dim xPos As String = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
+            Dim xQuantita As String = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
             Dim xCodice As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
             Dim currTotale As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text)
             Dim currPrezzoOri As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(12).Text)
             ' Same steps as the x2 button. Example: quantity "1" with total 7.50 gives a bill
             ' change of -7.50 and +30.00, and the row becomes 30.00.
-            Select Case xPos
+            Select Case xQuantita
                 Case "1/2"
                     lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * 1)), "0.00")
                     currTotale = currPrezzoOri
@@ -130,8 +130,8 @@ Partial Public Class frmComanda
                 Case "4"
                     Exit Sub
                 Case "5", "6", "7"
-                    currTotale = currTotale / CInt(xPos)
-                    lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * CInt(xPos))), "0.00")
+                    currTotale = currTotale / CInt(xQuantita)
+                    lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * CInt(xQuantita))), "0.00")
             End Select
             lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) + (CDec(currTotale * 4)), "0.00")
             currTotale = currTotale * 4
@@ -151,11 +151,11 @@ Partial Public Class frmComanda
         Try
             Dim elemento As New ListViewItem
             InsertPiatto(CODICE_COMANDA, CODICE_TAVOLO, CODICE_PORTATA, ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(0).Text, "5", ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(1).Text)
-            Dim xPos As String = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
+            Dim xQuantita As String = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
             Dim xCodice As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
             Dim currTotale As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text)
             Dim currPrezzoOri As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(12).Text)
-            Select Case xPos
+            Select Case xQuantita
                 Case "1/2"
                     lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) - (CDec(currTotale * 1)), "0.00")
                     currTotale = currPrezzoOri
@@ -225,8 +225,8 @@ Partial Public Class frmComanda
                         listaPietanze.Items.Clear()
                         ' arrayTavoli is indexed by the table code, so the code must be a valid
                         ' index into it.
-                        Dim prova As Button = arrayTavoli.GetValue(CType(CODICE_TAVOLO, Int32))
-                        prova.BackColor = System.Drawing.Color.Red
+                        Dim myButton As Button = arrayTavoli.GetValue(CType(CODICE_TAVOLO, Int32))
+                        myButton.BackColor = System.Drawing.Color.Red
                         TAVOLI_LIBERI = TAVOLI_LIBERI - 1
                         TAVOLI_OCCUPATI = TAVOLI_OCCUPATI + 1
                     Else

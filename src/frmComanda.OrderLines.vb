@@ -263,12 +263,12 @@ Partial Public Class frmComanda
 		Dim codice_piatto, prog As Integer
 		Try
 			If listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(8).Text = "ATTENDERE" Then Exit Sub
-			codice_piatto = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
-			prog = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text)
+			prog = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
+			codice_piatto = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text)
 			' The index is kept in activeItem so the variant panel knows which bill line it
 			' belongs to.
 			activeItem = listaPietanze.FocusedItem.Index
-			CreateMyListVarianti(prog, codice_piatto)
+			CreateMyListVarianti(codice_piatto, prog)
 			If ListaVariantiDisp.Items.Count <= 0 Then
 			End If
 
@@ -287,8 +287,8 @@ Partial Public Class frmComanda
 	''' the total.
 	''' </summary>
 	Private Sub btnElimina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnElimina.Click
+		Dim cod_piatto As Integer
 		Dim prog As Integer
-		Dim sCodice As Integer
 		Dim prezzo As String
 		Dim tempItem As New ListViewItem
 
@@ -296,10 +296,10 @@ Partial Public Class frmComanda
 			If listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(8).Text = "ATTENDERE" Then
 				listaPietanze.Items.Remove(listaPietanze.Items(listaPietanze.FocusedItem.Index))
 			Else
-				sCodice = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
-				prog = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text)
+				prog = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
+				cod_piatto = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text)
 				prezzo = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text
-				DeletePiatto(CODICE_COMANDA, prog, sCodice)
+				DeletePiatto(CODICE_COMANDA, cod_piatto, prog)
 				tempItem = listaPietanze.Items(listaPietanze.FocusedItem.Index)
 				listaPietanze.Items.Remove(tempItem)
 				listaPietanze.Focus()
@@ -321,6 +321,7 @@ Partial Public Class frmComanda
 	Private Sub btnDimezza_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Dimezza.Click
 		Dim sPrezzo As Decimal
 		Dim prog As Integer
+		Dim cod_piatto As Integer
 		Dim coefficiente As String
 		Dim tempItem As ListViewItem
 		Try
@@ -371,12 +372,11 @@ Partial Public Class frmComanda
 			' and with 30 percent it rises by 7,00.
 			lblTotaleConto.Text = (Format((CType(lblTotaleConto.Text, Double) + (sPrezzo - ((sPrezzo * COSTO_PERC_MEZZA_PORZIONE) / 100))), "0.00"))
 			sPrezzo = (sPrezzo - ((sPrezzo * COSTO_PERC_MEZZA_PORZIONE) / 100))
-			prog = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text
+			cod_piatto = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text
 			listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text = "1/2"
 			listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text = sPrezzo
-			' The stored line becomes the same half portion. As in btnElimina, prog now holds column
-			' 6, the dish code, and column 0 holds the line's prog.
-			UpdatePiatto(CODICE_COMANDA, prog, CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text), "0,5", sPrezzo, 0, 0)
+			' The stored line becomes the same half portion.
+			UpdatePiatto(CODICE_COMANDA, cod_piatto, prog, "0,5", sPrezzo, 0, 0)
 		Catch ex As Exception
 			MsgBox("Selezionare un piatto/bevanda", MsgBoxStyle.Information)
 		End Try

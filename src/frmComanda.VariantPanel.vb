@@ -128,8 +128,8 @@ Partial Public Class frmComanda
     Private Sub btnNewVariante_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewVariante.Click
 
         Dim IDNewVar As Integer
-        Dim Pietanza As Integer
-        Dim tmpINT As Integer
+        Dim Portata As Integer
+        Dim CodiceVariante As Integer
         Dim tmpItem As New ListViewItem
 
         ' On blank input the panel is left, as Annulla leaves it, and the buttons come back on.
@@ -153,13 +153,14 @@ Partial Public Class frmComanda
         Cursor.Current = Cursors.WaitCursor
 
 
-        ' Column 5 of the focused dish is the dish id that AddNewVariante receives.
-        Pietanza = CInt(Me.listaPietanze.Items(Me.listaPietanze.FocusedItem.Index).SubItems(5).Text)
+        ' Column 5 of the focused dish is its course: AddNewVariante gives the new variant to
+        ' every dish of that course.
+        Portata = CInt(Me.listaPietanze.Items(Me.listaPietanze.FocusedItem.Index).SubItems(5).Text)
 
 
-        tmpINT = AddNewVariante(Pietanza, txtNewVariante.Text)
+        CodiceVariante = AddNewVariante(Portata, txtNewVariante.Text)
 
-        If tmpINT < 0 Then
+        If CodiceVariante < 0 Then
             'Se c'e' stato un errore datamanager mi restituisce un valore negativo
             MessageBox.Show("Errore di inserimento. Contattare il supporto!", "RistoPalm")
 
@@ -180,7 +181,7 @@ Partial Public Class frmComanda
         ' The new row has the returned id in column 1, price 0 in column 2, the name in column 3
         ' and an empty state in column 4. With pz 0, pressing Poco or Molto on it never changes a
         ' price.
-        tmpItem.SubItems.Add(CStr(tmpINT))
+        tmpItem.SubItems.Add(CStr(CodiceVariante))
         tmpItem.SubItems.Add(CStr(0))
         tmpItem.SubItems.Add(txtNewVariante.Text)
         tmpItem.SubItems.Add("")
