@@ -666,7 +666,7 @@ Public Class Tavoli
 
             ' The local file is deleted only after the copy reports success. On failure it stays
             ' in the working folder and False is returned.
-            If Not UtilityFiles.CopyCEPC(DIR_WORK_CE & nomeFile, COMPUTER_NAME & nomeFile, True, 1) Then
+            If Not UtilityFiles.CopyCEPC(DIR_WORK_CE & nomeFile, COMPUTER_NAME & nomeFile, True, ModVar.SENDNOWAIT) Then
                 Return False
             End If
 
@@ -850,7 +850,7 @@ Public Class Tavoli
 
             ' Nothing is deleted unless the copy succeeds, so a failed send leaves the order in
             ' place to be sent again.
-            If Not UtilityFiles.CopyCEPC(DIR_WORK_CE & nomeFile, COMPUTER_NAME & nomeFile, True, 1) Then
+            If Not UtilityFiles.CopyCEPC(DIR_WORK_CE & nomeFile, COMPUTER_NAME & nomeFile, True, ModVar.SENDNOWAIT) Then
                 Return False
             End If
 

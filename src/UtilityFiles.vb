@@ -13,7 +13,7 @@ Public Class UtilityFiles
 
             ' Blocca l'esecuzione fino alla corretta copia del file
             '=====================================================
-            If flag_modSync = 0 Then    'Sincrono
+            If flag_modSync = ModVar.SENDWAIT Then    'Sincrono
                 While Not ModVar.COPYFILE
                     If File.Exists(destFileName) Then
                         ModVar.COPYFILE = True

@@ -463,9 +463,9 @@ Partial Public Class frmComanda
                 UpdateOrdinePiatto(CODICE_COMANDA, cod_piatto, prog, i)
 
                 Select Case olvItemA.SubItems(8).Text
-                    Case "ATTENDERE"
+                    Case ATTESA
                         ' se il piatto venisse eliminato prima di poter inserire l'attesa
-                        If olvItemS.SubItems(8).Text = "----------------------" Then
+                        If olvItemS.SubItems(8).Text = RAGRUPPA Then
                             ' If the dish after a wait marker was removed, leaving a separator,
                             ' the marker applies to the row after that. At the end of the list i +
                             ' 2 is out of range, and the generic handler cancels the send.
@@ -481,11 +481,11 @@ Partial Public Class frmComanda
                         ' A wait marker writes the following dish with 1.
                         UpdatePiatto(CODICE_COMANDA, cod_piatto, prog, quantita, 0, 1, i)
 
-                    Case "----------------------"
+                    Case RAGRUPPA
                         ' A separator next to a wait marker is skipped. The marker already updated
                         ' the following dish, so each dish is written with only one of the two
                         ' values.
-                        If olvItemP.SubItems(8).Text = "ATTENDERE" Or olvItemS.SubItems(8).Text = "ATTENDERE" Then Continue For
+                        If olvItemP.SubItems(8).Text = ATTESA Or olvItemS.SubItems(8).Text = ATTESA Then Continue For
                         prog = olvItemS.SubItems(0).Text
                         cod_piatto = olvItemS.SubItems(6).Text
                         If olvItemS.SubItems(10).Text = "1/2" Then
@@ -502,7 +502,7 @@ Partial Public Class frmComanda
             i = listaPietanze.Items.Count - 1
             olvItemA = listaPietanze.Items(i)
             ' The last row gets an order only if it is a dish and not a separator or wait marker.
-            If olvItemA.SubItems(8).Text <> "----------------------" And olvItemA.SubItems(8).Text <> "ATTENDERE" Then
+            If olvItemA.SubItems(8).Text <> RAGRUPPA And olvItemA.SubItems(8).Text <> ATTESA Then
                 prog = olvItemA.SubItems(0).Text
                 cod_piatto = olvItemA.SubItems(6).Text
                 UpdateOrdinePiatto(CODICE_COMANDA, cod_piatto, prog, i)

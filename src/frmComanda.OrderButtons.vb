@@ -218,9 +218,9 @@ Partial Public Class frmComanda
                 If InsertAttese() Then
                     mTavoli.SetNumeroCoperti(CODICE_TAVOLO, CType(txtNumCoperti.Value, Int32))
                     If mTavoli.SaveComandaToFile(CODICE_COMANDA) Then
-                        ' The table is marked state 2, and its counters and colour change only
+                        ' The table is marked occupied, and its counters and colour change only
                         ' after the order file was saved.
-                        mTavoli.SetStatoTavolo(CODICE_TAVOLO, 2)
+                        mTavoli.SetStatoTavolo(CODICE_TAVOLO, ModVar.OCCUPATO)
                         SetMaxCodComanda(CODICE_COMANDA)
                         listaPietanze.Items.Clear()
                         ' arrayTavoli is indexed by the table code, so the code must be a valid
@@ -297,8 +297,8 @@ Partial Public Class frmComanda
                 ' No separator goes above the first row, and none directly above or below an
                 ' existing wait row. This keeps two wait rows from becoming adjacent.
                 If listaPietanze.FocusedItem.Index = 0 Then Exit Sub
-                If listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(8).Text = "ATTENDERE" Then Exit Sub
-                If listaPietanze.Items(listaPietanze.FocusedItem.Index - 1).SubItems(8).Text = "ATTENDERE" Then Exit Sub
+                If listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(8).Text = ATTESA Then Exit Sub
+                If listaPietanze.Items(listaPietanze.FocusedItem.Index - 1).SubItems(8).Text = ATTESA Then Exit Sub
 
                 Dim key As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
                 xCodiceCategoria = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text)
@@ -314,7 +314,7 @@ Partial Public Class frmComanda
                 elemento.SubItems.Add(0)
                 elemento.SubItems.Add(xCodiceCategoria)
                 elemento.SubItems.Add(0)
-                elemento.SubItems.Add("ATTENDERE")
+                elemento.SubItems.Add(ATTESA)
                 elemento.SubItems.Add("")
                 elemento.SubItems.Add("")
                 elemento.SubItems.Add("")
@@ -359,8 +359,8 @@ Partial Public Class frmComanda
             Dim xCodiceCategoria As Integer
             ' Same placement rules as the wait separator, applied to the dashed group line.
             If listaPietanze.FocusedItem.Index = 0 Then Exit Sub
-            If listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(8).Text = "----------------------" Then Exit Sub
-            If listaPietanze.Items(listaPietanze.FocusedItem.Index - 1).SubItems(8).Text = "----------------------" Then Exit Sub
+            If listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(8).Text = RAGRUPPA Then Exit Sub
+            If listaPietanze.Items(listaPietanze.FocusedItem.Index - 1).SubItems(8).Text = RAGRUPPA Then Exit Sub
 
             Dim key As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
             xCodiceCategoria = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text)
@@ -375,7 +375,7 @@ Partial Public Class frmComanda
             elemento.SubItems.Add(0)
             elemento.SubItems.Add(xCodiceCategoria)
             elemento.SubItems.Add(0)
-            elemento.SubItems.Add("----------------------")
+            elemento.SubItems.Add(RAGRUPPA)
             elemento.SubItems.Add("")
             elemento.SubItems.Add("")
             elemento.SubItems.Add("")

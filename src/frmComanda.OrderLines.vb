@@ -99,7 +99,7 @@ Partial Public Class frmComanda
 		Dim i As Integer
 		Try
 			For i = 0 To listaPietanze.Items.Count - 1
-				If listaPietanze.Items(i).SubItems(8).Text = "ATTENDERE" Or listaPietanze.Items(i).SubItems(8).Text = "----------------------" Then
+				If listaPietanze.Items(i).SubItems(8).Text = ATTESA Or listaPietanze.Items(i).SubItems(8).Text = RAGRUPPA Then
 					Return True
 				End If
 			Next
@@ -262,7 +262,7 @@ Partial Public Class frmComanda
 	Private Sub btnVariante_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVariante.Click
 		Dim codice_piatto, prog As Integer
 		Try
-			If listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(8).Text = "ATTENDERE" Then Exit Sub
+			If listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(8).Text = ATTESA Then Exit Sub
 			prog = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
 			codice_piatto = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text)
 			' The index is kept in activeItem so the variant panel knows which bill line it
@@ -293,7 +293,7 @@ Partial Public Class frmComanda
 		Dim tempItem As New ListViewItem
 
 		Try
-			If listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(8).Text = "ATTENDERE" Then
+			If listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(8).Text = ATTESA Then
 				listaPietanze.Items.Remove(listaPietanze.Items(listaPietanze.FocusedItem.Index))
 			Else
 				prog = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)

@@ -242,7 +242,7 @@ Partial Public Class frmMain
     Private Sub btAnnulla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAnnulla.Click
 
         ' Esce senza scrivere le modifiche
-        Text = "RistoPalm ver 3.4"
+        Text = NOME_APP
         pnlMain.Focus()
         pnlMain.BringToFront()
 
@@ -302,7 +302,7 @@ Partial Public Class frmMain
             ' uses them even before the next start.
             UtilityFiles.WriteToFileINI(DIR_WORK_CE & FILE_INI_CE, NET_COMPUTER, NET_PALMARE, PASSWD, COD_ATTIVAZIONE, CAMERIERE, TIPO_SEL)
 
-            Text = "RistoPalm ver 3.4"
+            Text = NOME_APP
             pnlMain.BringToFront()
         End If
 

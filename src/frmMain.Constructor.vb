@@ -39,8 +39,7 @@ Partial Public Class frmMain
             pnlMain.BringToFront()
             pnlMain.Focus()
 
-            ' Keep this text matched with the caption set on Me.Text below.
-            lblVersione.Text = "RistoPalm ver 3.4"
+            lblVersione.Text = NOME_APP
             lblVersione.Show()
 
             ReadFileINI(DIR_WORK_CE & FILE_INI_CE)
@@ -51,7 +50,7 @@ Partial Public Class frmMain
             ImpostaTavoli()
 
             mTavoli.ResetProgUpdate(0)
-            Me.Text = "RistoPalm ver 3.4"
+            Me.Text = NOME_APP
         Else
             Application.Exit()
             ' Without a database the main screen is not shown: the program ends here.
