@@ -57,7 +57,6 @@ Public Class Tavoli
             File.Copy(fileToRead, fileName)
 
             sr = New StreamReader(fileName)
-            Dim lastUpdate As DateTime
 
             ' All local tables, pending comande included, are emptied before any line is parsed.
             ' If a section fails later, False is returned with only the rows read up to that
@@ -154,35 +153,30 @@ Public Class Tavoli
 
                     Case "[PORTATE]"
                         If Not LoadSectionPortate(sLine) Then
-                            LoadFileANAGS = False
                             sr.Close()
                             Return False
                         End If
 
                     Case "[PIATTI]"
                         If Not LoadSectionPiatti(sLine) Then
-                            LoadFileANAGS = False
                             sr.Close()
                             Return False
                         End If
 
                     Case "[VARIANTI]"
                         If Not LoadSectionVarianti(sLine) Then
-                            LoadFileANAGS = False
                             sr.Close()
                             Return False
                         End If
 
                     Case "[CAMERIERI]"
                         If Not LoadSectionCamerieri(sLine) Then
-                            LoadFileANAGS = False
                             sr.Close()
                             Return False
                         End If
 
                     Case "[CONFIG]"
                         If Not LoadSectionConfig(sLine) Then
-                            LoadFileANAGS = False
                             sr.Close()
                             Return False
                         End If
@@ -219,7 +213,7 @@ Public Class Tavoli
     ''' </summary>
     Public Function LoadFileTavoli(ByVal flagSemaforo As Boolean) As Boolean
 
-        Dim fileName, sLine As String
+        Dim sLine As String
 
         Dim title As String = ""
         Dim fileToRead As String
@@ -273,8 +267,6 @@ Public Class Tavoli
             End Try
 
             sr = New StreamReader(fileToCopy)
-
-            Dim lastUpdate As DateTime
 
             sLine = sr.ReadLine()
 
@@ -707,7 +699,6 @@ Public Class Tavoli
         Try
 
             Dim numCols As Int32
-            Dim numRows As Int32
             Dim countCol As Int32
 
             sw = File.CreateText(DIR_WORK_CE & nomeFile)
@@ -729,7 +720,6 @@ Public Class Tavoli
 
             numCols = drTavoli.FieldCount()
             countCol = 0
-            numRows = 0
 
             sw.WriteLine("[" & COD_ATTIVAZIONE & "]")
             sw.WriteLine("[COMANDE]")
@@ -774,7 +764,6 @@ Public Class Tavoli
 
                 sw.WriteLine(sLine)
 
-                numRows = numRows + 1
                 sLine = ""
                 countCol = 0
 
@@ -802,7 +791,6 @@ Public Class Tavoli
 
             numCols = drTavoli.FieldCount()
             countCol = 0
-            numRows = 0
 
 
             sw.WriteLine("[VARIANTI]")
@@ -837,7 +825,6 @@ Public Class Tavoli
 
                 sw.WriteLine(sLine)
 
-                numRows = numRows + 1
                 sLine = ""
                 countCol = 0
 
@@ -1086,16 +1073,16 @@ Public Class Tavoli
             ' even when a value has trailing spaces. Only the leading spaces of the next field are
             ' dropped by Trim. Layout: codice;descrizione;cod_menu;ordine;
             codice = line.Substring(0, line.IndexOf(";"))
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (codice.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (codice.Length + 1)).Trim
 
             descrizione = line.Substring(0, line.IndexOf(";"))
             line = line.Substring(line.IndexOf(";") + 1, line.Length - (descrizione.Length + 1)).Trim
 
             cod_menu = line.Substring(0, line.IndexOf(";"))
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (cod_menu.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (cod_menu.Length + 1)).Trim
 
             ordine = line.Substring(0, line.IndexOf(";"))
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (ordine.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (ordine.Length + 1)).Trim
 
             sSql = "INSERT INTO portate (codice, descrizione, cod_menu, ordine ) VALUES (@codice,@descrizione,@cod_menu,@ordine)"
 
@@ -1158,7 +1145,7 @@ Public Class Tavoli
             ' with every field, the last included, closed by ';'. A missing ';' makes IndexOf
             ' return -1, Substring throws, and False is returned.
             codice = line.Substring(0, line.IndexOf(";"))
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (codice.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (codice.Length + 1)).Trim
 
             descrizione = line.Substring(0, line.IndexOf(";"))
             line = line.Substring(line.IndexOf(";") + 1, line.Length - (descrizione.Length + 1)).Trim
@@ -1166,20 +1153,20 @@ Public Class Tavoli
             ' The decimal comma becomes a dot before storing, e.g. 7,50 becomes 7.50. The length
             ' is unchanged, so the slicing below still lines up.
             prezzo = line.Substring(0, line.IndexOf(";")).Replace(",", ".")
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (prezzo.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (prezzo.Length + 1)).Trim
 
             cod_portata = line.Substring(0, line.IndexOf(";"))
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (cod_portata.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (cod_portata.Length + 1)).Trim
 
             ' campo5 and campo6 are read only to step over their columns; they are not stored.
             campo5 = line.Substring(0, line.IndexOf(";"))
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (campo5.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (campo5.Length + 1)).Trim
 
             campo6 = line.Substring(0, line.IndexOf(";"))
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (campo6.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (campo6.Length + 1)).Trim
 
             cod_menu = line.Substring(0, line.IndexOf(";"))
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (cod_menu.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (cod_menu.Length + 1)).Trim
 
             ' ordine is converted before the remainder is sliced, so it must be written without
             ' leading zeros or spaces. A value like 05; makes Substring throw and the whole load
@@ -1244,16 +1231,16 @@ Public Class Tavoli
         Try
 
             codice = line.Substring(0, line.IndexOf(";"))
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (codice.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (codice.Length + 1)).Trim
 
             descrizione = line.Substring(0, line.IndexOf(";"))
             line = line.Substring(line.IndexOf(";") + 1, line.Length - (descrizione.Length + 1)).Trim
 
             prezzo = line.Substring(0, line.IndexOf(";")).Replace(",", ".")
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (prezzo.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (prezzo.Length + 1)).Trim
 
             cod_portata = line.Substring(0, line.IndexOf(";"))
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (cod_portata.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (cod_portata.Length + 1)).Trim
 
             ' A variant belongs to a course, not to a dish: it is copied once for every dish
             ' already loaded with that cod_portata. Example: a course with 3 dishes yields 3
@@ -1324,7 +1311,7 @@ Public Class Tavoli
         Try
 
             codice = line.Substring(0, line.IndexOf(";"))
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (codice.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (codice.Length + 1)).Trim
 
             descrizione = line.Substring(0, line.IndexOf(";"))
             line = line.Substring(line.IndexOf(";") + 1, line.Length - (descrizione.Length + 1)).Trim
@@ -1386,16 +1373,16 @@ Public Class Tavoli
         Try
 
             coperto = line.Substring(0, line.IndexOf(";"))
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (coperto.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (coperto.Length + 1)).Trim
 
             servizio = line.Substring(0, line.IndexOf(";"))
             line = line.Substring(line.IndexOf(";") + 1, line.Length - (servizio.Length + 1)).Trim
 
             mezza_porzione = line.Substring(0, line.IndexOf(";")).Replace(",", ".")
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (mezza_porzione.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (mezza_porzione.Length + 1)).Trim
 
             variante = line.Substring(0, line.IndexOf(";")).Replace(",", ".")
-            line = line.Substring(line.IndexOf(";") + 1, line.Length - (variante.ToString.Length + 1)).Trim
+            line = line.Substring(line.IndexOf(";") + 1, line.Length - (variante.Length + 1)).Trim
 
             sSql = "INSERT INTO config (coperto, servizio, mezza_porzione, variante ) VALUES (@coperto,@servizio,@mezza_porzione,@variante)"
 

@@ -11,7 +11,6 @@ Partial Public Class frmComanda
     Private Function SetMaxCodComanda(ByVal cod_comanda As Integer) As Boolean
         ' The update has no WHERE clause, so every row in codici receives the new code.
         Dim cmdTalrenia As SqlCeCommand = Nothing
-        Dim drTalrenia As SqlCeDataReader = Nothing
 
         Try
             ' Preparazione della stringa da eseguire

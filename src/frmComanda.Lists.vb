@@ -18,7 +18,6 @@ Partial Public Class frmComanda
         Dim rsd As SqlCeDataReader = Nothing
         Dim strSQL As String = ""
         Dim conta_bottoni As Integer = 0
-        Dim fc As Integer = 0
 
         ' True unless an exception is caught below or a tab's courses fail to load.
         LoadMenu = True
@@ -30,8 +29,6 @@ Partial Public Class frmComanda
 
             cmd = New SqlCeCommand(strSQL, ModVar.cnTalrenia)
             rsd = cmd.ExecuteReader()
-
-            fc = rsd.FieldCount
 
             conta_bottoni = 0
 
@@ -175,13 +172,6 @@ Partial Public Class frmComanda
         Dim rsd As SqlCeDataReader = Nothing
         Dim strSQL As String
         Dim fc As Integer
-        Dim lvItem As ListViewItem
-        Dim lvSubItem As ListViewItem
-        Dim totaleConto As Decimal = 0
-        Dim conta As Integer = 0
-
-        lvSubItem = New ListViewItem
-        lvItem = New ListViewItem
 
         'resetto la lista dei piatti
         ListaPiatti.Items.Clear()
@@ -370,15 +360,6 @@ Partial Public Class frmComanda
         Dim rsd As SqlCeDataReader = Nothing
         Dim strSQL As String
         Dim fc As Integer
-        Dim lvItem As ListViewItem
-        Dim lvSubItem As ListViewItem
-        Dim totaleConto As Decimal = 0
-        Dim conta As Integer
-
-        conta = 0
-
-        lvSubItem = New ListViewItem
-        lvItem = New ListViewItem
 
         CreateMyListVarianti = True
 
@@ -488,15 +469,7 @@ Partial Public Class frmComanda
         Dim rsd As SqlCeDataReader = Nothing
         Dim strSQL As String
         Dim fc As Integer
-        Dim lvItem As ListViewItem
-        Dim lvSubItem As ListViewItem
         Dim totaleConto As Decimal = 0
-        Dim conta As Integer
-
-        conta = 0
-
-        lvSubItem = New ListViewItem
-        lvItem = New ListViewItem
 
         'resetto la lista dei piatti
         listaPietanze.Items.Clear()
@@ -660,15 +633,7 @@ Partial Public Class frmComanda
         Dim rsd As SqlCeDataReader = Nothing
         Dim strSQL As String
         Dim fc As Integer
-        Dim lvItem As ListViewItem
-        Dim lvSubItem As ListViewItem
         Dim totaleConto As Decimal = 0
-        Dim conta As Integer
-
-        conta = 0
-
-        lvSubItem = New ListViewItem
-        lvItem = New ListViewItem
 
         'resetto la lista dei piatti
         listaPietanze.Items.Clear()

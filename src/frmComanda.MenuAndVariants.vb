@@ -72,7 +72,6 @@ Partial Public Class frmComanda
     Private Sub btnVarianteMeno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVarianteMeno.Click
 
         Try
-            Dim obj As New ListViewItem
             Dim PrezzoPiatto, PrezzoVariante As Decimal
             Dim VecchiaVariante As String
             Dim Moltiplicatore As Double
@@ -83,7 +82,6 @@ Partial Public Class frmComanda
             ' The price comes from activeItem but the portion count comes from the focused row.
             ' Both must be the same dish, or the amounts will not match.
             PrezzoPiatto = listaPietanze.Items(activeItem).SubItems(9).Text
-            obj = ListaVariantiDisp.Items(ListaVariantiDisp.FocusedItem.Index)
             ListaVariantiDisp.Items(ListaVariantiDisp.FocusedItem.Index).SubItems(4).Text = "Senza"
             PrezzoVariante = ListaVariantiDisp.Items(ListaVariantiDisp.FocusedItem.Index).SubItems(2).Text
 
@@ -135,7 +133,6 @@ Partial Public Class frmComanda
     Private Sub btnVariantePiu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVariantePiu.Click
         Try
 
-            Dim obj As New ListViewItem
             Dim PrezzoPiatto, PrezzoVariante As Decimal
             Dim VecchiaVariante As String
             Dim Moltiplicatore As Double
@@ -143,7 +140,6 @@ Partial Public Class frmComanda
             ' Must be read before the next lines write "Con".
             VecchiaVariante = ListaVariantiDisp.Items(ListaVariantiDisp.FocusedItem.Index).SubItems(4).Text
             PrezzoPiatto = listaPietanze.Items(activeItem).SubItems(9).Text
-            obj = ListaVariantiDisp.Items(ListaVariantiDisp.FocusedItem.Index)
             ListaVariantiDisp.Items(ListaVariantiDisp.FocusedItem.Index).SubItems(4).Text = "Con"
             PrezzoVariante = ListaVariantiDisp.Items(ListaVariantiDisp.FocusedItem.Index).SubItems(2).Text
 
@@ -182,7 +178,6 @@ Partial Public Class frmComanda
     ''' </summary>
     Private Sub btnVarianteClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVarianteClear.Click
         Try
-            Dim obj As New ListViewItem
             Dim PrezzoPiatto, PrezzoVariante As Decimal
             Dim VecchiaVariante As String
             Dim Moltiplicatore As Double
@@ -395,17 +390,13 @@ Partial Public Class frmComanda
     Private Sub btn_6x_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_6x.Click
         Try
             ' Questa subroutine consente la Multi_Unità
-            Dim obj As New ListViewItem
-            Dim index As Integer
             Dim PrezzoUnitario, Prezzo_Temp As Decimal
-            Dim ID_Piatto As Integer
             Dim Quantita As String
 
             ' Inserisco il piatto in lista
             InsertPiatto(CODICE_COMANDA, CODICE_TAVOLO, CODICE_PORTATA, ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(0).Text, "6", ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(1).Text)
 
             Quantita = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
-            ID_Piatto = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text
             Prezzo_Temp = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text
             PrezzoUnitario = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(12).Text
 
@@ -448,7 +439,6 @@ Partial Public Class frmComanda
             Prezzo_Temp = Prezzo_Temp * 6
 
             ' Eseguo l'aggiornamento dell'Item selezionato dalla lista
-            index = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text
             listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text = "6"
             listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text = Prezzo_Temp
 
@@ -466,17 +456,13 @@ Partial Public Class frmComanda
     Private Sub btn_7x_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_7x.Click
         Try
             ' Questa subroutine consente la Multi_Unità
-            Dim obj As New ListViewItem
-            Dim index As Integer
             Dim PrezzoUnitario, Prezzo_Temp As Decimal
-            Dim ID_Piatto As Integer
             Dim Quantita As String
 
             ' Inserisco il piatto in lista
             InsertPiatto(CODICE_COMANDA, CODICE_TAVOLO, CODICE_PORTATA, ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(0).Text, "7", ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(1).Text)
 
             Quantita = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
-            ID_Piatto = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text
             Prezzo_Temp = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text
             PrezzoUnitario = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(12).Text
 
@@ -513,7 +499,6 @@ Partial Public Class frmComanda
             Prezzo_Temp = Prezzo_Temp * 7
 
             ' Eseguo l'aggiornamento dell'Item selezionato dalla lista
-            index = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text
             listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text = "7"
             listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text = Prezzo_Temp
 

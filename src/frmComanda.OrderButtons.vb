@@ -12,13 +12,11 @@ Partial Public Class frmComanda
 
     Private Sub btn_2X_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_2X.Click
         Try
-            Dim elemento As New ListViewItem
             ' Adds the dish focused in ListaPiatti with quantity "2", then rewrites the focused
             ' order row. On that row, subitem 10 holds the quantity text, 9 the row total and 12
             ' the unit price.
             InsertPiatto(CODICE_COMANDA, CODICE_TAVOLO, CODICE_PORTATA, ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(0).Text, "2", ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(1).Text)
             Dim xQuantita As String = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
-            Dim xCodice As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
             Dim currTotale As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text)
             Dim currPrezzoOri As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(12).Text)
             ' The old row total comes off the bill before the new one goes on. Both steps read
@@ -56,7 +54,6 @@ Partial Public Class frmComanda
             ' currTotale is a unit price here. It becomes the row total only after this line.
             lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) + (CDec(currTotale * 2)), "0.00")
             currTotale = currTotale * 2
-            Dim currPos As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text)
 
             listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text = "2"
             listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text = currTotale
@@ -67,10 +64,8 @@ Partial Public Class frmComanda
 
     Private Sub btn_3X_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_3X.Click
         Try
-            Dim elemento As New ListViewItem
             InsertPiatto(CODICE_COMANDA, CODICE_TAVOLO, CODICE_PORTATA, ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(0).Text, "3", ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(1).Text)
             Dim xQuantita As String = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
-            Dim xCodice As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
             Dim currTotale As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text)
             Dim currPrezzoOri As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(12).Text)
             ' Same steps as the x2 button. Example: quantity "2" with total 12.00 gives a unit of
@@ -96,7 +91,6 @@ Partial Public Class frmComanda
             End Select
             lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) + (CDec(currTotale * 3)), "0.00")
             currTotale = currTotale * 3
-            Dim currPos As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text)
 
             listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text = "3"
             listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text = currTotale
@@ -106,10 +100,8 @@ Partial Public Class frmComanda
     End Sub
     Private Sub btn_4X_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_4X.Click
         Try
-            Dim elemento As New ListViewItem
             InsertPiatto(CODICE_COMANDA, CODICE_TAVOLO, CODICE_PORTATA, ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(0).Text, "4", ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(1).Text)
             Dim xQuantita As String = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
-            Dim xCodice As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
             Dim currTotale As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text)
             Dim currPrezzoOri As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(12).Text)
             ' Same steps as the x2 button. Example: quantity "1" with total 7.50 gives a bill
@@ -135,7 +127,6 @@ Partial Public Class frmComanda
             End Select
             lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) + (CDec(currTotale * 4)), "0.00")
             currTotale = currTotale * 4
-            Dim currPos As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text)
 
             listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text = "4"
             listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text = currTotale
@@ -149,10 +140,8 @@ Partial Public Class frmComanda
     ''' </summary>
     Private Sub btn_5X_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_5X.Click
         Try
-            Dim elemento As New ListViewItem
             InsertPiatto(CODICE_COMANDA, CODICE_TAVOLO, CODICE_PORTATA, ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(0).Text, "5", ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(1).Text)
             Dim xQuantita As String = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
-            Dim xCodice As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
             Dim currTotale As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text)
             Dim currPrezzoOri As Decimal = CDec(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(12).Text)
             Select Case xQuantita
@@ -183,7 +172,6 @@ Partial Public Class frmComanda
             End Select
             lblTotaleConto.Text = Format(CType(lblTotaleConto.Text, Double) + (CDec(currTotale * 5)), "0.00")
             currTotale = currTotale * 5
-            Dim currPos As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text)
 
             listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text = "5"
             listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(9).Text = currTotale
@@ -300,9 +288,7 @@ Partial Public Class frmComanda
                 If listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(8).Text = ATTESA Then Exit Sub
                 If listaPietanze.Items(listaPietanze.FocusedItem.Index - 1).SubItems(8).Text = ATTESA Then Exit Sub
 
-                Dim key As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
                 xCodiceCategoria = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text)
-                Dim xPos As String = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
                 ' The separator keeps the 13-column layout of dish rows. It uses code 0, the
                 ' focused row's category in subitem 6, its label in subitem 8, and empty total,
                 ' quantity and price columns.
@@ -362,9 +348,7 @@ Partial Public Class frmComanda
             If listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(8).Text = RAGRUPPA Then Exit Sub
             If listaPietanze.Items(listaPietanze.FocusedItem.Index - 1).SubItems(8).Text = RAGRUPPA Then Exit Sub
 
-            Dim key As Integer = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(0).Text)
             xCodiceCategoria = CInt(listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(6).Text)
-            Dim xPos As String = listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(10).Text
             ' The row has the same column layout as the wait separator, with the dashed text in
             ' subitem 8.
             elemento.Text = 0

@@ -148,7 +148,6 @@ Partial Public Class frmComanda
 	Public Function UpdatePiatto(ByVal cod_comanda As Integer, ByVal cod_piatto As Integer, ByVal prog As Integer, ByVal quantita As String, ByVal prezzo As Decimal, ByVal attesa As Integer, ByVal ordine As Integer) As Boolean
 		Dim sTalrenia As String
 		Dim cmdTalrenia As SqlCeCommand = Nothing
-		Dim drTalrenia As SqlCeDataReader = Nothing
 
 		Try
 			sTalrenia = "update comande set quantita = @quantita,"
@@ -181,7 +180,6 @@ Partial Public Class frmComanda
 	Public Function UpdateOrdinePiatto(ByVal cod_comanda As Integer, ByVal cod_piatto As Integer, ByVal prog As Integer, ByVal ordine As Integer) As Boolean
 		Dim sTalrenia As String
 		Dim cmdTalrenia As SqlCeCommand = Nothing
-		Dim drTalrenia As SqlCeDataReader = Nothing
 
 		Try
 			sTalrenia = "update comande set ordine = " & ordine
@@ -214,7 +212,6 @@ Partial Public Class frmComanda
 	Public Function UpdatePrezzoPiatto(ByVal cod_comanda As Integer, ByVal cod_piatto As Integer, ByVal prog As Integer, ByVal prezzo As Decimal, ByVal variante As String) As Boolean
 		Dim sTalrenia As String
 		Dim cmdTalrenia As SqlCeCommand = Nothing
-		Dim drTalrenia As SqlCeDataReader = Nothing
 
 		Try
 			sTalrenia = "update comande set prezzo = " & prezzo.ToString.Replace(",", ".") & ","
@@ -290,7 +287,7 @@ Partial Public Class frmComanda
 		Dim cod_piatto As Integer
 		Dim prog As Integer
 		Dim prezzo As String
-		Dim tempItem As New ListViewItem
+		Dim tempItem As ListViewItem
 
 		Try
 			If listaPietanze.Items(listaPietanze.FocusedItem.Index).SubItems(8).Text = ATTESA Then
@@ -323,10 +320,7 @@ Partial Public Class frmComanda
 		Dim prog As Integer
 		Dim cod_piatto As Integer
 		Dim coefficiente As String
-		Dim tempItem As ListViewItem
 		Try
-
-			tempItem = New ListViewItem
 
 			InsertPiatto(CODICE_COMANDA, CODICE_TAVOLO, CODICE_PORTATA, CInt(ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(0).Text), "1/2", ListaPiatti.Items(ListaPiatti.FocusedItem.Index).SubItems(1).Text)
 

@@ -8,8 +8,7 @@ Partial Public Class frmComanda
     ''' </summary>
     Private Sub btnVariantePoco_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVariantePoco.Click
         Try
-            Dim passItems As New ListViewItem
-            Dim tmpPrice, tmpPiet, pz As Decimal
+            Dim tmpPrice, pz As Decimal
             Dim tipoVariante As String
 
             Dim fattore As Double
@@ -19,7 +18,6 @@ Partial Public Class frmComanda
             tipoVariante = ListaVariantiDisp.Items(ListaVariantiDisp.FocusedItem.Index).SubItems(4).Text
             tmpPrice = CDec(listaPietanze.Items(activeItem).SubItems(9).Text)
 
-            passItems = ListaVariantiDisp.Items(ListaVariantiDisp.FocusedItem.Index)
             ListaVariantiDisp.Items(ListaVariantiDisp.FocusedItem.Index).SubItems(4).Text = "Poco"
 
             pz = CDec(ListaVariantiDisp.Items(ListaVariantiDisp.FocusedItem.Index).SubItems(2).Text)
@@ -60,8 +58,7 @@ Partial Public Class frmComanda
     Private Sub btnVarianteMolto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVarianteMolto.Click
 
         Try
-            Dim passItems As New ListViewItem
-            Dim tmpPrice, tmpPiet, pz As Decimal
+            Dim tmpPrice, pz As Decimal
             Dim tipoVariante As String
 
             Dim fattore As Double
@@ -69,7 +66,6 @@ Partial Public Class frmComanda
             tipoVariante = ListaVariantiDisp.Items(ListaVariantiDisp.FocusedItem.Index).SubItems(4).Text
             tmpPrice = CDec(listaPietanze.Items(activeItem).SubItems(9).Text)
 
-            passItems = ListaVariantiDisp.Items(ListaVariantiDisp.FocusedItem.Index)
             ListaVariantiDisp.Items(ListaVariantiDisp.FocusedItem.Index).SubItems(4).Text = "Molto"
 
             pz = CDec(ListaVariantiDisp.Items(ListaVariantiDisp.FocusedItem.Index).SubItems(2).Text)
@@ -105,7 +101,6 @@ Partial Public Class frmComanda
     ''' </summary>
     Private Sub btnVarianteNuova_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVarianteNuova.Click
 
-        Dim tmpItem As New ListViewItem
 
         btnVarianteClear.Enabled = False
         btnVariantePoco.Enabled = False
@@ -182,7 +177,7 @@ Partial Public Class frmComanda
         ' and an empty state in column 4. With pz 0, pressing Poco or Molto on it never changes a
         ' price.
         tmpItem.SubItems.Add(CStr(CodiceVariante))
-        tmpItem.SubItems.Add(CStr(0))
+        tmpItem.SubItems.Add("0")
         tmpItem.SubItems.Add(txtNewVariante.Text)
         tmpItem.SubItems.Add("")
 

@@ -68,7 +68,7 @@ Partial Public Class frmMain
         Dim cmd As SqlCeCommand = Nothing
         Dim drd As SqlCeDataReader = Nothing
 
-        Dim myTabPage As New TabPage
+        Dim myTabPage As TabPage
         Dim myButton As Button
         myButton = Nothing
         i = 0
@@ -84,7 +84,7 @@ Partial Public Class frmMain
         Try
             ' Svuoto tutti i pulsanti dei tavoli
             For i = 0 To ModVar.NUMERO_TAB_TAVOLI - 1
-                myTabPage = CType(TabRistorante.TabPages(i), TabPage)
+                myTabPage = TabRistorante.TabPages(i)
                 ' The first NUMERO_TAV_X_TAB controls of each tab page must be table buttons whose
                 ' Tag is an integer. That integer is the slot in arrayTavoli. For example, 3 tabs
                 ' of 5 buttons fill 15 slots.
@@ -147,9 +147,6 @@ Partial Public Class frmMain
         Dim cmd As SqlCeCommand = Nothing
         Dim drd As SqlCeDataReader = Nothing
         Dim SqlTmp As String
-        Dim i As Integer
-        Dim _return As Boolean = False
-        i = 0
 
         Try
             SqlTmp = "Select codice, descrizione from camerieri"
@@ -296,7 +293,7 @@ Partial Public Class frmMain
             ModVar.PASSWD = PASSWD
             ModVar.COD_ATTIVAZIONE = COD_ATTIVAZIONE
             ModVar.CAMERIERE = CAMERIERE
-            TIPO_SELEZIONE = TIPO_SEL.ToString
+            TIPO_SELEZIONE = TIPO_SEL
 
             ' Values are written to ModVar first and then to the INI file, so the running session
             ' uses them even before the next start.
@@ -454,7 +451,7 @@ Partial Public Class frmMain
     ''' Timer2 itself.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        LblOrario.Text = Format(Format(TimeOfDay, "HH:mm:ss"), "")
+        LblOrario.Text = Format(TimeOfDay, "HH:mm:ss")
 
         ' refresh anche Timer2 (refreshAgent)
         Timer2.Enabled = ModVar.TIMER_ENABLED
@@ -518,7 +515,7 @@ Partial Public Class frmMain
             mTavoli.LoadConfigTavolo()
 
             ' Numero Coperti da File
-            Comanda.txtNumCoperti.Value = CType(mTavoli.GetMaxCoperti(CODICE_TAVOLO), Decimal)
+            Comanda.txtNumCoperti.Value = mTavoli.GetMaxCoperti(CODICE_TAVOLO)
 
             ' Color comparison matches only the exact colours set in ImpostaTavoli.
             Select Case myButton.BackColor
@@ -552,7 +549,7 @@ Partial Public Class frmMain
                     ElseIf Ris = MsgBoxResult.No Then
                         Dim Ris1 As Boolean = False
                         Ris1 = InitializeComanda(CODICE_TAVOLO, myButton.Text)
-                        Comanda.txtNumCoperti.Value = CType(mTavoli.GetNumCoperti(CODICE_TAVOLO), Decimal)
+                        Comanda.txtNumCoperti.Value = mTavoli.GetNumCoperti(CODICE_TAVOLO)
                         If Ris1 Then Comanda.Visible = True Else TIMER_ENABLED = True
                     Else
                         TIMER_ENABLED = True
