@@ -879,7 +879,7 @@ Public Class Tavoli
 
 #End Region
 
-#Region "Workers Load Funcition"
+#Region "Workers Load Function"
 
     ''' <summary>
     ''' Inserts one table from numreg;descrizione;stato;max_coperti;cod_cameriere;prenotazione;

@@ -17,7 +17,7 @@ Partial Public Class frmComanda
         Dim cmd As SqlCeCommand = Nothing
         Dim rsd As SqlCeDataReader = Nothing
         Dim strSQL As String = ""
-        Dim conta_bottoni As Integer = 0
+        Dim conta_tab As Integer = 0
 
         ' True unless an exception is caught below or a tab's courses fail to load.
         LoadMenu = True
@@ -30,19 +30,19 @@ Partial Public Class frmComanda
             cmd = New SqlCeCommand(strSQL, ModVar.cnTalrenia)
             rsd = cmd.ExecuteReader()
 
-            conta_bottoni = 0
+            conta_tab = 0
 
             While rsd.Read
 
                 If Not rsd.IsDBNull(1) Then
 
-                    Me.TabCuinaBar.TabPages(conta_bottoni).Text = rsd.GetValue(1).ToString
+                    Me.TabCuinaBar.TabPages(conta_tab).Text = rsd.GetValue(1).ToString
 
                     'assegno il codice
-                    Me.TabCuinaBar.TabPages(conta_bottoni).Tag = rsd.GetValue(0).ToString
+                    Me.TabCuinaBar.TabPages(conta_tab).Tag = rsd.GetValue(0).ToString
 
                     'carico le sue portate
-                    If Not LoadPortate(conta_bottoni, rsd.GetValue(0).ToString()) Then LoadMenu = False
+                    If Not LoadPortate(conta_tab, rsd.GetValue(0).ToString()) Then LoadMenu = False
 
 
                 End If
@@ -50,7 +50,7 @@ Partial Public Class frmComanda
                 ' The counter moves on even for rows with a null description. Tab position
                 ' therefore always equals row position, and a skipped row leaves its tab as it
                 ' was.
-                conta_bottoni = conta_bottoni + 1
+                conta_tab = conta_tab + 1
 
             End While
 
@@ -92,7 +92,7 @@ Partial Public Class frmComanda
     ''' 7, 6 and 5 are filled, and 4 down to 0 are cleared and disabled. Courses beyond the number
     ''' of buttons are not shown.
     ''' </summary>
-    Private Function LoadPortate(ByVal idxTab As Integer, ByVal tipo_memu As String) As Boolean
+    Private Function LoadPortate(ByVal idxTab As Integer, ByVal tipo_menu As String) As Boolean
 
         Dim cmd As SqlCeCommand = Nothing
         Dim rsd As SqlCeDataReader = Nothing
@@ -112,7 +112,7 @@ Partial Public Class frmComanda
             strSQL = strSQL & " order by ordine"
 
             cmd = New SqlCeCommand(strSQL, ModVar.cnTalrenia)
-            cmd.Parameters.AddWithValue("@cod_menu", tipo_memu)
+            cmd.Parameters.AddWithValue("@cod_menu", tipo_menu)
             rsd = cmd.ExecuteReader()
 
             ' VB's And evaluates both sides, so Read runs once more after the last button is used.

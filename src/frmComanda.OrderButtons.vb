@@ -1,7 +1,4 @@
 Imports System.Data.SqlServerCe
-Imports System.Data.SqlClient
-Imports System.Math
-Imports System.DateTime
 Partial Public Class frmComanda
     Inherits System.Windows.Forms.Form
 
